@@ -1,0 +1,90 @@
+Imports Duplicate_Finder_2009.Scan
+Imports Duplicate_Finder_2009.Functions
+Imports ComponentFactory.Krypton.Toolkit
+Imports System.Security.Cryptography
+Imports System.Windows.Forms
+Imports System.ComponentModel
+Partial Public Class DupesFrm
+    Inherits KryptonForm
+
+#Region "Variables"
+
+
+#End Region
+
+#Region "Private Sub Methods"
+
+    Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        InvokeRefreshColors(Me)
+    End Sub
+
+    Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+
+        ' A cancelled task leaves the results grid untouched.
+        If IsAsyncCancelled(e) Then Return
+
+        RefreshControl2(ResultList)
+        InvokeFlushMemory(Me)
+
+    End Sub
+
+    Private Const SEE_MASK_INVOKEIDLIST As Integer = &HC
+
+
+#End Region
+
+
+#Region "Methods"
+
+#Region "MainFrm methods"
+
+
+
+
+    Private Sub MainFrm_DragDrop1(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+
+        If HasDataFormat(GetDragData(e), DataFormats.FileDrop) Then
+
+
+            Dim files As String()
+
+            files = CType(GetDragData(e), IDataObject).GetData(DataFormats.FileDrop, False)
+
+            Dim i As Integer
+            Dim filestring As String
+
+            For i = 0 To files.Length - 1
+
+                filestring = files(i)
+
+                ' Only directories are added; plain files in the same drop are ignored.
+                If DirectoryExists(filestring) = True Then
+
+                    ' A folder already in the list as an exact match is skipped, so dropping it
+                    ' again adds no duplicate entry.
+                    If FindListItemExact(GetListBoxControl(GetFoldersList(Me)), filestring) <> -1 Then Continue For
+
+                    AddListItem(GetListBoxItems(GetFoldersList(Me)), filestring)
+
+                End If
+
+            Next
+        End If
+    End Sub
+
+    Private Sub MainFrm_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+        If HasDataFormat(e.Data, DataFormats.FileDrop) Then
+            ' Copy is offered only for file-drop data; other data gets None, so the no-drop cursor
+            ' shows and DragDrop is not raised.
+            SetDragEffect(e, DragDropEffects.Copy)
+        Else
+            SetDragEffect(e, DragDropEffects.None)
+        End If
+    End Sub
+
+#End Region
+
+#End Region
+
+
+End Class

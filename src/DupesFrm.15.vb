@@ -1,0 +1,170 @@
+Imports ComponentFactory.Krypton.Toolkit
+Imports Licensing
+
+Partial Public Class DupesFrm
+    Inherits KryptonForm
+#Region " Public Declarations "
+    Const SEE_MASK_INVOKEIDLIST As Int32 = &HC
+#End Region
+    Private Sub Start_Scanning()
+        ' With no folders there is nothing to scan, so the add-path dialog opens and scanning does
+        ' not start.
+        If lst_Folders.Items.Count = 0 Then
+            NewMsgBox(ModuleLoader.DecryptString(17934), vbOKOnly)
+            lnk_AddPath_LinkClicked(Nothing, Nothing)
+            Exit Sub
+        End If
+        InvokeSaveSettings(Me)
+        InvokeResetCounters(Me) 'Reset the counters
+        SetControlsLocked(Me, False)
+        InvokeValidateAll(Me)
+        Timer1.Enabled = True
+        Status = ModuleLoader.DecryptString(18078)
+        ' SelectedIndex must be 0 or more; CByte fails on -1.
+        vDateOption = CByte(GetDateOptionsComboBox(Me).SelectedIndex)
+        My.Settings.Save()
+        If opt_MusicDuplicates.Checked = True Then
+            ' Music mode ignores the mask combo and uses a fixed mask.
+            vFileMask = ModuleLoader.DecryptString(18098)
+        Else
+            vFileMask = cmb_Mask.Text
+            ' Keeps the text after the first separator, with one substring removed. If the
+            ' separator is absent, IndexOf gives -1, so the whole text is kept.
+            vFileMask = vFileMask.Substring(vFileMask.IndexOf(ModuleLoader.DecryptString(18124)) + 1).Replace(ModuleLoader.DecryptString(18130), "").Trim
+        End If
+        'Scan The Selected Paths for FIles
+        BackgroundWorker1.RunWorkerAsync()
+    End Sub
+    Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Dim ListFolder As String = ""
+        Dim MaskList As String() = Nothing
+
+        ' A mask containing this token runs one fixed-pattern scan per folder; any other mask is
+        ' split, and every folder is scanned once per pattern.
+        If vFileMask.Contains(ModuleLoader.DecryptString(18136)) Then
+            ListFolder = ModuleLoader.DecryptString(18146)
+        Else
+            ListFolder = ""
+            MaskList = Split(vFileMask, ModuleLoader.DecryptString(18156), -1, CompareMethod.Binary)
+        End If
+
+        ' In the mask-list branch this is True only for the first ScanPath call. In the
+        ' single-pattern branch it stays True for every folder.
+        vStopFolderCnt = True
+        ' Suspends notifications, index upkeep and constraints while rows are loaded; EndLoadData
+        ' turns them back on.
+        FilesDb.BeginLoadData()
+        'Scan the Selected folders for the Selected Files
+        For x As Int16 = 0 To lst_Folders.Items.Count - 1
+            If ListFolder = String.Empty Then
+                For Each item As String In MaskList
+                    ScanPath(CStr(lst_Folders.Items(x)), item)
+                    vStopFolderCnt = False
+                Next
+            Else
+                ScanPath(CStr(lst_Folders.Items(x)), ListFolder)
+            End If
+        Next
+        FilesDb.EndLoadData()
+    End Sub
+
+    Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        Dim FilterString As String = ""
+        Dim dv() As DataRow = Nothing
+        vFinish = Now
+        ' TimeSpan.ToString gives "hh:mm:ss.fffffff", and cutting two characters past the last
+        ' colon keeps "hh:mm:ss"; for example "00:01:23.4567890" has its last colon at 5, so
+        ' Substring(0, 8) gives "00:01:23".
+        GetTimeLabel(Me).Text = (vFinish - vStart).ToString.Substring(0, (vFinish - vStart).ToString.LastIndexOf(":"c) + 3)
+        GetStatusLabel(Me).Text = ModuleLoader.DecryptString(18162) & CStr(vTotalFiles) & ModuleLoader.DecryptString(18182) & CStr(vTotalFolders)
+        ' The first-phase timer stops and the second-phase timer runs until BackgroundWorker2
+        ' completes.
+        Timer1.Enabled = False
+        GetTimer2(Me).Enabled = True
+        If opt_ByteByByte.Checked = True Then
+            FilterString = ModuleLoader.DecryptString(18212)
+            If GetBFileNameCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18224)
+            If chk_bFileExt.Checked = True Then FilterString = FilterString & ModuleLoader.DecryptString(18248)
+            If GetBDateTimeCheckBox(Me).Checked Then FilterString += ModuleLoader.DecryptString(18260)
+            ' Select with an empty filter returns every row, and the second argument is the sort
+            ' order, so FilterString is built as a sort expression here and in the branches below.
+            dv = FilesDb.Select("", FilterString)
+        ElseIf GetCrc32Option(Me).Checked Then
+            FilterString = ModuleLoader.DecryptString(18282)
+            If GetCFileExtCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18294)
+            If GetCDateTimeCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18306)
+            If GetCZipArchivesCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18328)
+            dv = FilesDb.Select("", FilterString & ModuleLoader.DecryptString(18340))
+        ElseIf opt_MusicDuplicates.Checked = True Then
+            InvokeUpdateMp3WmaTags(Me)
+            dv = FilesDb.Select("", ModuleLoader.DecryptString(18352))
+        ElseIf opt_SameFileName.Checked = True Then
+            If GetSFileNameCheckBox(Me).Checked Then FilterString = ModuleLoader.DecryptString(18396)
+            ' The separator is added only when a key is already present. If no box is checked, the
+            ' sort stays empty and Select returns the rows unsorted.
+            If GetSFileExtCheckBox(Me).Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18418), "") & ModuleLoader.DecryptString(18424)
+            If GetSFileSizeCheckBox(Me).Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18434), "") & ModuleLoader.DecryptString(18440)
+            If GetSDateTimeCheckBox(Me).Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18452), "") & ModuleLoader.DecryptString(18458)
+            dv = FilesDb.Select("", FilterString)
+        ElseIf opt_PatternDuplicates.Checked Then
+            FilterString = ModuleLoader.DecryptString(18478)
+            If GetPFileExtCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18492)
+            If GetPFileSizeCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18504)
+            If chk_pDateTime.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18518)
+            dv = FilesDb.Select("", FilterString)
+        End If
+        ' The selected rows travel on as an array, so the table is disposed before the second
+        ' worker starts.
+        FilesDb.Dispose()
+        FlushMemory()
+        'Start background Worker for Duplicate File Search
+        BackgroundWorker2.RunWorkerAsync(dv)
+    End Sub
+    Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Dim Rows As DataRow() = CType(e.Argument, DataRow())
+        ' The branch order matches the sort choice in BackgroundWorker1_RunWorkerCompleted, so
+        ' each search gets rows sorted for its own comparison.
+        If opt_ByteByByte.Checked = True Then
+            'Do a byte comparison of the files
+            InvokeSearchByteByByte(Me, Rows)
+        ElseIf GetCrc32Option(Me).Checked Then
+            InvokeSearchCrc32(Me, Rows)
+        ElseIf Me.opt_MusicDuplicates.Checked = True Then
+            InvokeSearchMp3orWma(Me, Rows)
+        ElseIf Me.opt_SameFileName.Checked = True Then
+            InvokeSearchSimilarNames(Me, Rows)
+        ElseIf Me.opt_PatternDuplicates.Checked = True Then
+            PatternSearch(Rows)
+        End If
+    End Sub
+
+    Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        GetTimer2(Me).Enabled = False
+        If DoCancel Then
+            lblProgress.Text = ModuleLoader.DecryptString(18540)
+        Else
+            lblProgress.Text = ModuleLoader.DecryptString(18592)
+        End If
+        vFinish = Now
+        lblTime.Text = (vFinish - vStart).ToString.Substring(0, (vFinish - vStart).ToString.LastIndexOf(":"c) + 3)
+        GetStatusLabel(Me).Text = ModuleLoader.DecryptString(18652) & CStr(vDupesCnt) & ModuleLoader.DecryptString(18694) & ConvertFileSizeAuto(Me, vDupesSize) & ModuleLoader.DecryptString(18754) & CStr(vTotalFiles) & ModuleLoader.DecryptString(18780) & CStr(vTotalFolders)
+        If GetThumbnail(Me).Checked Then
+            ' Taller rows leave room for thumbnails.
+            GetResultList(Me).RowTemplate.Height = 60
+        Else
+            GetResultList(Me).RowTemplate.Height = 22
+        End If
+        ' Layout is suspended while the grid binds to DupesDb.
+        GetResultList(Me).SuspendLayout()
+        GetResultList(Me).DataSource = DupesDb
+        GetResultList(Me).ResumeLayout()
+        InvokeAssignNames(Me)
+        SetControlsLocked(Me, True)
+        FlushMemory()
+        Status = ModuleLoader.DecryptString(18810)
+        GetResultList(Me).Refresh()
+        If DupesDb.Rows.Count = 0 Then
+            NewMsgBox(ModuleLoader.DecryptString(18826), vbOKOnly)
+        End If
+    End Sub
+End Class

@@ -1,0 +1,117 @@
+Imports System.ComponentModel
+Imports System.Security.Cryptography
+Imports VB = Microsoft.VisualBasic
+Imports System.ComponentModel.Design
+Imports ComponentFactory.Krypton.Toolkit
+Imports ComponentFactory.Krypton.Navigator
+Imports ComponentFactory.Krypton.Ribbon
+Imports ComponentFactory.Krypton.Workspace
+Imports ComponentFactory.Krypton.Docking
+Imports ComponentFactory.Krypton.Command
+Imports ComponentFactory.Krypton.Ribbon.ColorTables
+Imports WMPLib
+Imports Duplicate_Finder_2009.IO_Functions
+Imports Duplicate_Finder_2009.Folder_Functions
+Imports Duplicate_Finder_2009.String_Functions
+Imports Duplicate_Finder_2009.Shell_Functions
+Imports Duplicate_Finder_2009.My.Resources
+Imports Duplicate_Finder_2009.MusicTagWriter
+Imports Duplicate_Finder_2009.MediaTagWriter
+Imports Duplicate_Finder_2009.ZipFunctions
+Imports ICSharpCode.SharpZipLib.Zip
+Imports ICSharpCode.SharpZipLib.Core
+Imports IntelliLock.Licensing
+Imports Duplicate_Finder_2009.Microsoft.Samples
+
+Partial Public Class DupesFrm
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+#Region "Declarations"
+
+
+    ''' <summary>
+    ''' Me.Refresh() takes no arguments, so it binds to the inherited Control.Refresh rather than to
+    ''' this two-argument overload and does not recurse.
+    ''' </summary>
+    Private Overloads Sub Refresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Enter
+        Me.Refresh()
+    End Sub
+
+#End Region
+    ''' <summary>
+    ''' Both PerformClick calls run their handlers synchronously, in this order.
+    ''' </summary>
+    Public Sub Reset_To_Default_Settings(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        btn_tp1.PerformClick()
+        Form1.RestoreDefaultToolStripMenuItem.PerformClick()
+    End Sub
+
+
+Private Sub donation_page_menu_Item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The licence file is expected under Data beside the executable. Style 1 opens the window
+        ' normal with focus.
+        Shell("explorer """ & System.Windows.Forms.Application.StartupPath & "\Data\License.txt", 1)
+    End Sub
+
+    Private Sub Btn_Latest_Version_check_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Process.Start("http://downloads.example/")
+
+        Catch
+            ' A failed browser launch gives only a beep, with no message.
+            Beep()
+        End Try
+    End Sub
+
+    Private Sub ShowAboutForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        My.Forms.AboutBox.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Only Escape is handled; every other key passes through with no effect.
+    ''' </summary>
+    Private Sub MenuCancel_Click(ByVal sender As System.Object, ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Escape Then
+            Dim cancel As New DialogResult
+            ' Yes is the default button, so pressing Enter at the prompt confirms the stop.
+            cancel = MessageBoxEx.Show(Me, Localizer.ConfirmStopScan, _
+            Localizer.Confirm_Stop_Scan, MessageBoxButtons.YesNo, _
+            MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+
+            If (cancel = DialogResult.Yes) Then
+
+                ' The start controls are re-enabled and the cancel controls disabled before
+                ' cancel_method runs. Answering No leaves the scan and all four controls as they
+                ' were.
+                Me.m_scan.Enabled = True
+                Me.t_start.Enabled = True
+
+                Me.m_cancel.Enabled = False
+                Me.t_cancel.Enabled = False
+
+                cancel_method()
+
+            End If
+        End If
+    End Sub
+
+    Private Sub License_Expired(ByVal sender As Object, ByVal e As EventArgs)
+
+        If License.TrialRestricted Then
+            'If license.TrialRestricted is True then this means that the trial period was restricted
+            'by the realtime protection.
+
+        Else
+
+        End If
+
+    End Sub
+
+
+    Private Sub LicenseChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If EvaluationMonitor.CurrentLicense.LicenseStatus = IntelliLock.Licensing.LicenseStatus.Licensed Then
+        Else
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,28 @@
+Imports System.Net.Mail
+Public Class ErrorLog
+    Private Sub KryptonButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KryptonButton1.Click
+
+        Try
+            ' An empty grid sends nothing.
+            If Me.err_lst.RowCount = 0 Then Exit Sub
+            Dim sm As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient
+            Dim ms As String = ""
+
+            Dim i As Integer
+            For i = 0 To Me.err_lst.RowCount - 1
+                ' Column 3 is the hidden cErrLog column, so only the detail text is sent, one row
+                ' per line.
+                ms = CStr(ms & Me.err_lst.Item(3, i).Value & vbCrLf)
+            Next
+
+            sm.Host = "mail.support.example"
+            sm.Port = 25
+            sm.Send("errors@support.example", "support@support.example", "ERROR report", ms)
+            MsgBox("done")
+
+        Catch
+            MsgBox("error")
+        End Try
+
+    End Sub
+End Class
