@@ -55,7 +55,7 @@ Public Class DeadEntriesFrm
         Try
             For i As Integer = 0 To DupesFrm.DupesDb.Rows.Count - 1
                 ' DBID becomes the row's position, 0 upward.
-                DupesFrm.DupesDb.Rows(i)(DupesStr_Fields.DBID) = i
+                DupesFrm.DupesDb.Rows(i)("Dt") = i
             Next
         Catch ex As Exception
         End Try
@@ -67,4 +67,15 @@ Public Class DeadEntriesFrm
         Me.Close()
     End Sub
 
+End Class
+
+''' <summary>
+''' Names in DupesDb: the group of a row, and the rows whose files are gone (deleted or moved).
+''' </summary>
+Public Class DupesStr_Fields
+    Public Const DBID As String = "Grp"
+End Class
+
+Public Class DuplicateFilesTableHandler
+    Public Const PurgeYes As String = "Deleted = 1"
 End Class

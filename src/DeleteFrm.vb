@@ -54,7 +54,7 @@ Public Class DeleteFrm
     Private Sub btn_Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Start.Click
 
         '-- Now get only rows with been tagged yes for deletion
-        MarkedItems = DupesFrm.DupesDb.Select("dDelete OR dKeep")
+        MarkedItems = DupesFrm.DupesDb.Select("Marked <> 0")
         ' When nothing is marked, no controls are locked and the dialog stays open.
         If MarkedItems.Length <= 0 Then
             MsgBox("You did not mark any files to be deleted.", MsgBoxStyle.OkOnly, "Delete")
@@ -134,7 +134,7 @@ Public Class DeleteFrm
             ' Cnt counts every row reached, including skipped and already-deleted ones; it drives
             ' both the 50-row limit and the progress bar.
             Cnt += 1
-            Path = dr("dPath")
+            Path = dr("FullName")
 
             ' Both branches apply the same limits, to a trial-restricted licence not in
             ' EvaluationMode or to any other licence not Licensed: stop after 50 rows and skip
@@ -148,7 +148,7 @@ Public Class DeleteFrm
                         Exit For
                     End If
                     '-- Skip files that are too big
-                    If dr.Item("dSize") > 2097152 Then
+                    If dr.Item("InternalSize") > 2097152 Then
                         If sec = True Then
                             PrintLine(FLen, Trim(Path & "  (skipped: file larger than 2 MB)"))
                         End If
@@ -163,7 +163,7 @@ Public Class DeleteFrm
                         Exit For
                     End If
                     '-- Skip files that are too big
-                    If dr.Item("dSize") > 2097152 Then
+                    If dr.Item("InternalSize") > 2097152 Then
                         If sec = True Then
                             PrintLine(FLen, Trim(Path & "  (skipped: file larger than 2 MB)"))
                         End If
@@ -174,7 +174,7 @@ Public Class DeleteFrm
             End If
 
             '-- if the file has already been deleted
-            If dr.Item("dDeleted") = 1 Then
+            If dr.Item("Deleted") = 1 Then
                 Continue For
             End If
 
@@ -191,7 +191,7 @@ Public Class DeleteFrm
                             PrintLine(FLen, Trim(Path & "  -> Recycle Bin"))
                         End If
                         '-- Update as deleted in Recycle Bin
-                        dr.Item("dDeleted") = "1"
+                        dr.Item("Deleted") = "1"
                     End If
                 Else
                     '-- Delete
@@ -204,7 +204,7 @@ Public Class DeleteFrm
                         If sec = True Then
                             PrintLine(FLen, Trim(Path & "  -> Deleted"))
                         End If
-                        dr.Item("dDeleted") = "1"
+                        dr.Item("Deleted") = "1"
                     End If
                 End If
 

@@ -15,20 +15,19 @@ Partial Public Class DupesFrm
 #Region "Private Sub Methods"
 
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        InvokeRefreshColors(Me)
+        RefreshColors()
     End Sub
 
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
 
         ' A cancelled task leaves the results grid untouched.
-        If IsAsyncCancelled(e) Then Return
+        If e.Cancelled Then Return
 
-        RefreshControl2(ResultList)
-        InvokeFlushMemory(Me)
+        ResultList.Refresh()
+        FlushMemory()
 
     End Sub
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = &HC
 
 
 #End Region
@@ -43,12 +42,12 @@ Partial Public Class DupesFrm
 
     Private Sub MainFrm_DragDrop1(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
 
-        If HasDataFormat(GetDragData(e), DataFormats.FileDrop) Then
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 
 
             Dim files As String()
 
-            files = CType(GetDragData(e), IDataObject).GetData(DataFormats.FileDrop, False)
+            files = CType(e.Data, IDataObject).GetData(DataFormats.FileDrop, False)
 
             Dim i As Integer
             Dim filestring As String
@@ -58,13 +57,13 @@ Partial Public Class DupesFrm
                 filestring = files(i)
 
                 ' Only directories are added; plain files in the same drop are ignored.
-                If DirectoryExists(filestring) = True Then
+                If IO.Directory.Exists(filestring) = True Then
 
                     ' A folder already in the list as an exact match is skipped, so dropping it
                     ' again adds no duplicate entry.
-                    If FindListItemExact(GetListBoxControl(GetFoldersList(Me)), filestring) <> -1 Then Continue For
+                    If lst_Folders.ListBox.FindStringExact(filestring) <> -1 Then Continue For
 
-                    AddListItem(GetListBoxItems(GetFoldersList(Me)), filestring)
+                    lst_Folders.Items.Add(filestring)
 
                 End If
 
@@ -73,12 +72,12 @@ Partial Public Class DupesFrm
     End Sub
 
     Private Sub MainFrm_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
-        If HasDataFormat(e.Data, DataFormats.FileDrop) Then
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             ' Copy is offered only for file-drop data; other data gets None, so the no-drop cursor
             ' shows and DragDrop is not raised.
-            SetDragEffect(e, DragDropEffects.Copy)
+            e.Effect = DragDropEffects.Copy
         Else
-            SetDragEffect(e, DragDropEffects.None)
+            e.Effect = DragDropEffects.None
         End If
     End Sub
 

@@ -15,10 +15,10 @@ Partial Public Class DupesFrm
         Try
             opt_MatchingFiles.Visible = False
 
-            tsb_Action.DropDown = cms_Action
-            m_MarkEasy.DropDown = cms_Mark
-            ' Both items share one cms_Mark menu.
-            tsb_QuickMark.DropDown = cms_Mark
+            m_action.DropDown = ctx_Action
+            t_MarkEasy.DropDown = ctx_Mark
+            ' Both items share one ctx_Mark menu.
+            btn_QuickMark.DropDown = ctx_Mark
 
             ' Every built-in palette gets the same font size before the saved skin is chosen.
             KryptonManager.PaletteOffice2007Black.BaseFontSize = 8.5F
@@ -137,9 +137,9 @@ Partial Public Class DupesFrm
             cmb_Mask.Text = My.Settings.FileMask
             cmb_DateOptions.Text = My.Settings.DateOption
 
-            dtp_DateFrom.Text = CStr(My.Settings.DateFrom)
-            dtp_DateTo.Text = CStr(My.Settings.DateTo)
-            dtp_DateTo.Checked = My.Settings.DateToEnabled
+            cmb_DateFrom.Text = CStr(My.Settings.DateFrom)
+            cmb_DateTo.Text = CStr(My.Settings.DateTo)
+            cmb_DateTo.Checked = My.Settings.DateToEnabled
 
             txt_FileSize1.Text = My.Settings.FileSize1
             txt_FileSize2.Text = My.Settings.FileSize2
@@ -151,7 +151,7 @@ Partial Public Class DupesFrm
                 Case 1
                     opt_ByteByByte.Checked = True
                 Case 2
-                    opt_Crc32.Checked = True
+                    opt_CRC32.Checked = True
                 Case 3
                     opt_MusicDuplicates.Checked = True
                 Case 4
@@ -163,30 +163,30 @@ Partial Public Class DupesFrm
             SetSearchLayout()
 
             chk_bFileName.Checked = My.Settings.chk_bFileName
-            num_bFileName.Value = My.Settings.num_bFileName
+            txt_bFileName.Value = My.Settings.num_bFileName
             chk_bFileExt.Checked = My.Settings.chk_bFileExt
             chk_bDateTime.Checked = My.Settings.chk_bDateTime
 
             chk_cFileName.Checked = My.Settings.chk_cFileName
-            num_cFileName.Value = My.Settings.num_cFileName
+            txt_cFileName.Value = My.Settings.num_cFileName
             chk_cFileExt.Checked = My.Settings.chk_cFileExt
             chk_cDateTime.Checked = My.Settings.chk_cDateTime
             chk_cZipArchives.Checked = My.Settings.chk_cZipArchives
 
             chk_mTitle.Checked = My.Settings.chk_mTitle
-            num_mTitle.Value = My.Settings.num_mTitle
+            txt_mTitle.Value = My.Settings.num_mTitle
             chk_mArtist.Checked = My.Settings.chk_mArtist
-            num_mArtist.Value = My.Settings.num_mArtist
+            txt_mArtist.Value = My.Settings.num_mArtist
             chk_mAlbum.Checked = My.Settings.chk_mAlbum
-            num_mAlbum.Value = My.Settings.num_mAlbum
+            txt_mAlbum.Value = My.Settings.num_mAlbum
 
             chk_sFileName.Checked = My.Settings.chk_sFileName
-            num_sFileName.Value = My.Settings.num_sFileName
+            txt_sFileName.Value = My.Settings.num_sFileName
             chk_sFileExt.Checked = My.Settings.chk_sFileExt
             chk_sFileSize.Checked = My.Settings.chk_sFileSize
             chk_sDateTime.Checked = My.Settings.chk_sDateTime
 
-            txt_pPattern.Text = My.Settings.txt_pPattern
+            txt_pPatern.Text = My.Settings.txt_pPattern
             chk_pFileExt.Checked = CBool(My.Settings.chk_pFileExt)
             chk_pFileSize.Checked = My.Settings.chk_pFileSize
             chk_pDateTime.Checked = My.Settings.chk_pDateTime
@@ -221,9 +221,9 @@ Partial Public Class DupesFrm
 
             grp_SearchOptions.Collapsed = My.Settings.ShowSearchPanel
             If grp_SearchOptions.Collapsed Then
-                btn_SearchPanel.Type = PaletteButtonSpecStyle.ArrowRight
+                btn_Search_Panel.Type = PaletteButtonSpecStyle.ArrowRight
             Else
-                btn_SearchPanel.Type = PaletteButtonSpecStyle.ArrowLeft
+                btn_Search_Panel.Type = PaletteButtonSpecStyle.ArrowLeft
             End If
 
             grp_Preview.Collapsed = My.Settings.ShowPreviewPanel
@@ -256,10 +256,10 @@ Partial Public Class DupesFrm
             Me.TopMost = My.Settings.AlwaysOnTop
             m_AlwaysOnTop.Checked = My.Settings.AlwaysOnTop
 
-            tsb_GrpColor1.BackColor = My.Settings.GroupColor1
-            tsb_GrpColor1.Image = CreateBoxImg(tsb_GrpColor1.BackColor, 0)
-            tsb_GrpColor2.BackColor = My.Settings.GroupColor2
-            tsb_GrpColor2.Image = CreateBoxImg(tsb_GrpColor2.BackColor, 0)
+            m_grp_color1.BackColor = My.Settings.GroupColor1
+            m_grp_color1.Image = CreateBoxImg(m_grp_color1.BackColor, 0)
+            m_grp_color2.BackColor = My.Settings.GroupColor2
+            m_grp_color2.Image = CreateBoxImg(m_grp_color2.BackColor, 0)
 
             ' The stored codes are 5 bytes, 1 automatic, 2 GB, 3 MB and 4 KB. PerformClick runs
             ' each menu item's own handler, and unknown codes change nothing.

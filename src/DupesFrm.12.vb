@@ -7,7 +7,6 @@ Partial Public Class DupesFrm
 
 #Region "Declarations"
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12
 
 #End Region
 
@@ -29,11 +28,11 @@ Partial Public Class DupesFrm
         txt_bFileName.Visible = opt_ByteByByte.Checked
 
         'CRC32 options
-        chk_cFileName.Visible = opt_Crc32.Checked
-        txt_cFileName.Visible = opt_Crc32.Checked
-        chk_cFileExt.Visible = opt_Crc32.Checked
-        chk_cDateTime.Visible = opt_Crc32.Checked
-        chk_cZipArchives.Visible = opt_Crc32.Checked
+        chk_cFileName.Visible = opt_CRC32.Checked
+        txt_cFileName.Visible = opt_CRC32.Checked
+        chk_cFileExt.Visible = opt_CRC32.Checked
+        chk_cDateTime.Visible = opt_CRC32.Checked
+        chk_cZipArchives.Visible = opt_CRC32.Checked
 
         'Get the layout for the music match
         chk_mAlbum.Visible = opt_MusicDuplicates.Checked
@@ -51,8 +50,8 @@ Partial Public Class DupesFrm
         txt_sFileName.Visible = opt_SameFileName.Checked
 
         'The pattern search options
-        lbl_FileName.Visible = opt_PatternDuplicates.Checked
-        txt_pPattern.Visible = opt_PatternDuplicates.Checked
+        lbl_pFileName.Visible = opt_PatternDuplicates.Checked
+        txt_pPatern.Visible = opt_PatternDuplicates.Checked
         chk_pFileExt.Visible = opt_PatternDuplicates.Checked
         chk_pFileSize.Visible = opt_PatternDuplicates.Checked
         chk_pDateTime.Visible = opt_PatternDuplicates.Checked
@@ -148,12 +147,12 @@ Partial Public Class DupesFrm
     ''' </summary>
     Private Sub btn_Search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Start the search according to the layout selected
-        tsb_Scan.PerformClick()
+        t_btn_Scan.PerformClick()
     End Sub
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Cancel the search
-        tsb_Cancel.PerformClick()
+        t_btn_cancel.PerformClick()
     End Sub
 
     ''' <summary>
@@ -162,7 +161,7 @@ Partial Public Class DupesFrm
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         vFinish = Date.Now
-        lblCurrentFolder.Text = vCurrentFolder
+        lblProgress.Text = vCurrentFolder
         ' TimeSpan text looks like "00:01:23.4567890". The last colon is at index 5, so 5 + 3 = 8
         ' characters are kept, giving "00:01:23" without the fraction of a second. A "d." day
         ' prefix is kept because it comes before the colons.

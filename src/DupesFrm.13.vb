@@ -11,7 +11,6 @@ Partial Public Class DupesFrm
 #Region "File Properties"
 
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12 '&HC
 
 #End Region
 
@@ -26,13 +25,13 @@ Partial Public Class DupesFrm
     ''' </summary>
     Private Sub grp_Preview_CollapsedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim Split2 As KryptonSplitContainer = CType(GetSplit2(Me), KryptonSplitContainer)
-            Dim FlowPreview As Control = CType(GetFlowPreview(Me), Control)
-            Dim PreviewGroup As Control = CType(GetPreviewGroup(Me), Control)
-            Dim BtnTp1 As ToolStripButton = CType(GetBtnTp1(Me), ToolStripButton)
+            Dim Split2 As KryptonSplitContainer = CType(Me.Split2, KryptonSplitContainer)
+            Dim FlowPreview As Control = CType(Me.Flow_Preview, Control)
+            Dim PreviewGroup As Control = CType(Me.grp_Preview, Control)
+            Dim BtnTp1 As ToolStripButton = CType(Me.btn_tp1, ToolStripButton)
 
             Split2.SuspendLayout()
-            FlowPreview.SuspendLayout()
+            Flow_Preview.SuspendLayout()
             ' BtnTp1 checked sizes the collapse by the preview group's height; otherwise by its
             ' width.
             If BtnTp1.Checked Then
@@ -121,13 +120,13 @@ Partial Public Class DupesFrm
         End If
 
         ' At least one tag criterion must stay on; Title is the fallback.
-        If Not chk_mTitle.Checked And Not CType(GetMArtistCheckBox(Me), KryptonCheckBox).Checked And Not CType(GetMAlbumCheckBox(Me), KryptonCheckBox).Checked Then
+        If Not chk_mTitle.Checked And Not CType(Me.chk_mArtist, KryptonCheckBox).Checked And Not CType(Me.chk_mAlbum, KryptonCheckBox).Checked Then
             chk_mTitle.Checked = True
         End If
 
         ' At least one match criterion must stay on; file name is the fallback.
-        If Not CType(GetSFileNameCheckBox(Me), KryptonCheckBox).Checked And Not CType(GetSFileExtCheckBox(Me), KryptonCheckBox).Checked And Not CType(GetSDateTimeCheckBox(Me), KryptonCheckBox).Checked And Not CType(GetSFileSizeCheckBox(Me), KryptonCheckBox).Checked Then
-            CType(GetSFileNameCheckBox(Me), KryptonCheckBox).Checked = True
+        If Not CType(Me.chk_sFileName, KryptonCheckBox).Checked And Not CType(Me.chk_sFileExt, KryptonCheckBox).Checked And Not CType(Me.chk_sDateTime, KryptonCheckBox).Checked And Not CType(Me.chk_sFileSize, KryptonCheckBox).Checked Then
+            CType(Me.chk_sFileName, KryptonCheckBox).Checked = True
         End If
 
         SepFound = 0
@@ -167,31 +166,31 @@ Partial Public Class DupesFrm
     ''' cancel controls stay enabled.
     ''' </summary>
     Private Sub LockCtls(ByVal Action As Boolean)
-        CType(GetTimer1(Me), Timer).Enabled = Not Action
+        CType(Me.Timer1, Timer).Enabled = Not Action
         Me.ResultList.Enabled = Action
         ' Redraw the grid now so its enabled state shows at once.
         Me.ResultList.Refresh()
         Me.MenuStrip1.Enabled = Action
-        CType(GetLocationsGroup(Me), Control).Enabled = Action
-        CType(GetFiltersGroup(Me), Control).Enabled = Action
-        CType(GetExclusionsGroup(Me), Control).Enabled = Action
-        CType(GetSearchEngineGroup(Me), Control).Enabled = Action
-        CType(GetPreviewGroup(Me), Control).Enabled = Action
+        CType(Me.grp_Locations, Control).Enabled = Action
+        CType(Me.grp_Filters, Control).Enabled = Action
+        CType(Me.grp_Exclusions, Control).Enabled = Action
+        CType(Me.grp_SearchEngine, Control).Enabled = Action
+        CType(Me.grp_Preview, Control).Enabled = Action
         Me.m_scan.Enabled = Action
-        CType(GetScanButton(Me), ToolStripItem).Enabled = Action
-        CType(GetSearchButton(Me), Control).Enabled = Action
-        CType(GetCancel(Me), ToolStripMenuItem).Enabled = Not Action
-        CType(GetCancelToolButton(Me), ToolStripItem).Enabled = Not Action
-        CType(GetCancelButton(Me), Control).Enabled = Not Action
-        CType(GetMarkEasyItem(Me), ToolStripItem).Enabled = Action
-        CType(GetRenameTool(Me), ToolStripItem).Enabled = Action
-        CType(GetCopyTool(Me), ToolStripItem).Enabled = Action
-        CType(GetMoveTool(Me), ToolStripItem).Enabled = Action
-        CType(GetDeleteTool(Me), ToolStripItem).Enabled = Action
+        CType(Me.t_btn_Scan, ToolStripItem).Enabled = Action
+        CType(Me.btn_Search, Control).Enabled = Action
+        CType(Me.m_cancel, ToolStripMenuItem).Enabled = Not Action
+        CType(Me.t_btn_cancel, ToolStripItem).Enabled = Not Action
+        CType(Me.btn_Cancel, Control).Enabled = Not Action
+        CType(Me.t_MarkEasy, ToolStripItem).Enabled = Action
+        CType(Me.t_Rename, ToolStripItem).Enabled = Action
+        CType(Me.t_copy, ToolStripItem).Enabled = Action
+        CType(Me.t_move, ToolStripItem).Enabled = Action
+        CType(Me.t_delete, ToolStripItem).Enabled = Action
         Me.t_preview.Enabled = Action
-        CType(GetBtnTp1(Me), ToolStripItem).Enabled = Action
-        CType(GetBtnTp2(Me), ToolStripItem).Enabled = Action
-        CType(GetExportToolButton(Me), ToolStripItem).Enabled = Action
+        CType(Me.btn_tp1, ToolStripItem).Enabled = Action
+        CType(Me.btn_tp2, ToolStripItem).Enabled = Action
+        CType(Me.t_export, ToolStripItem).Enabled = Action
     End Sub
 
 
@@ -205,7 +204,7 @@ Partial Public Class DupesFrm
         Dim Task2dbClone As DataTable = FilesDb.Clone
 
         Try
-            FileStrm = New ZipInputStream(CType(OpenReadStream(FileName), Stream))
+            FileStrm = New ZipInputStream(IO.File.OpenRead(FileName))
             ZipRec = FileStrm.GetNextEntry
 
             Do While Not ZipRec Is Nothing
@@ -243,7 +242,7 @@ Partial Public Class DupesFrm
 
     Private Function isDirExcluded(ByVal vDir As String) As Boolean
         Dim Nii As Short
-        Dim ExItems As ListBox.ObjectCollection = CType(GetExclusionsList(Me), ListBox).Items
+        Dim ExItems As ListBox.ObjectCollection = CType(Me.lst_Exclusions, ListBox).Items
         For Nii = 0 To ExItems.Count - 1
             ' Case-insensitive prefix match on characters, e.g. "C:\Temp" also matches
             ' "C:\Temporary".

@@ -6,7 +6,6 @@ Imports System.Security.Cryptography
 Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12
    
    
     '---------------------------------------------------------------------------------
@@ -108,11 +107,11 @@ Partial Public Class DupesFrm
 
         vStart = Now
 
-        StatusLabel.Text = String.Empty
-        TimeLabel.Text = "00:00:00"
+        lblStatus.Text = String.Empty
+        lblTime.Text = "00:00:00"
 
         DoCancel = False
-        My.Forms.ErrorLogForm.ErrorLogEntries.Rows.Clear()
+        My.Forms.ErrorLog.err_lst.Rows.Clear()
 
         'Recreate the files table
         If Not FilesDb Is Nothing Then
@@ -138,6 +137,7 @@ Partial Public Class DupesFrm
         FilesDb.Columns.Add("Genre", GetType(String))
         FilesDb.Columns.Add("Year", GetType(String))
         FilesDb.Columns.Add("Duration", GetType(String))
+        FilesDb.Columns.Add("CRC", GetType(Long))
 
         'Empty the Dupes table
         If Not DupesDb Is Nothing Then
@@ -167,16 +167,17 @@ Partial Public Class DupesFrm
         DupesDb.Columns.Add("Dt", GetType(Integer))
         DupesDb.Columns.Add("Marked", GetType(Integer))
         DupesDb.Columns.Add("Duration", GetType(Double))
+        DupesDb.Columns.Add("Deleted", GetType(Integer)).DefaultValue = 0
 
         ResultList.SuspendLayout()
         ResultList.Text = ""
         ResultList.ResumeLayout()
 
-        FlowPreview.SuspendLayout()
+        Flow_Preview.SuspendLayout()
         Try
             ' The previews are taken off the panel before the players and pictures are disposed. A
             ' failure here skips the remaining disposals, but layout still resumes.
-            FlowPreview.Controls.Clear()
+            Flow_Preview.Controls.Clear()
 
             For i As Integer = 0 To UBound(vPlayers)
                 If Not vPlayers(i) Is Nothing Then
@@ -198,7 +199,7 @@ Partial Public Class DupesFrm
             ReDim vPics(0)
         Catch ex As Exception
         End Try
-        FlowPreview.ResumeLayout()
+        Flow_Preview.ResumeLayout()
 
         FlushMemory()
     End Sub

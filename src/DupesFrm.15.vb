@@ -4,7 +4,6 @@ Imports Licensing
 Partial Public Class DupesFrm
     Inherits KryptonForm
 #Region " Public Declarations "
-    Const SEE_MASK_INVOKEIDLIST As Int32 = &HC
 #End Region
     Private Sub Start_Scanning()
         ' With no folders there is nothing to scan, so the add-path dialog opens and scanning does
@@ -14,14 +13,14 @@ Partial Public Class DupesFrm
             lnk_AddPath_LinkClicked(Nothing, Nothing)
             Exit Sub
         End If
-        InvokeSaveSettings(Me)
-        InvokeResetCounters(Me) 'Reset the counters
-        SetControlsLocked(Me, False)
-        InvokeValidateAll(Me)
+        SaveSettings()
+        ResetCounters() 'Reset the counters
+        LockCtls(False)
+        Validate_All()
         Timer1.Enabled = True
         Status = ModuleLoader.DecryptString(18078)
         ' SelectedIndex must be 0 or more; CByte fails on -1.
-        vDateOption = CByte(GetDateOptionsComboBox(Me).SelectedIndex)
+        vDateOption = CByte(Me.cmb_DateOptions.SelectedIndex)
         My.Settings.Save()
         If opt_MusicDuplicates.Checked = True Then
             ' Music mode ignores the mask combo and uses a fixed mask.
@@ -75,41 +74,41 @@ Partial Public Class DupesFrm
         ' TimeSpan.ToString gives "hh:mm:ss.fffffff", and cutting two characters past the last
         ' colon keeps "hh:mm:ss"; for example "00:01:23.4567890" has its last colon at 5, so
         ' Substring(0, 8) gives "00:01:23".
-        GetTimeLabel(Me).Text = (vFinish - vStart).ToString.Substring(0, (vFinish - vStart).ToString.LastIndexOf(":"c) + 3)
-        GetStatusLabel(Me).Text = ModuleLoader.DecryptString(18162) & CStr(vTotalFiles) & ModuleLoader.DecryptString(18182) & CStr(vTotalFolders)
+        Me.lblTime.Text = (vFinish - vStart).ToString.Substring(0, (vFinish - vStart).ToString.LastIndexOf(":"c) + 3)
+        Me.lblStatus.Text = ModuleLoader.DecryptString(18162) & CStr(vTotalFiles) & ModuleLoader.DecryptString(18182) & CStr(vTotalFolders)
         ' The first-phase timer stops and the second-phase timer runs until BackgroundWorker2
         ' completes.
         Timer1.Enabled = False
-        GetTimer2(Me).Enabled = True
+        Me.Timer2.Enabled = True
         If opt_ByteByByte.Checked = True Then
             FilterString = ModuleLoader.DecryptString(18212)
-            If GetBFileNameCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18224)
+            If Me.chk_bFileName.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18224)
             If chk_bFileExt.Checked = True Then FilterString = FilterString & ModuleLoader.DecryptString(18248)
-            If GetBDateTimeCheckBox(Me).Checked Then FilterString += ModuleLoader.DecryptString(18260)
+            If Me.chk_bDateTime.Checked Then FilterString += ModuleLoader.DecryptString(18260)
             ' Select with an empty filter returns every row, and the second argument is the sort
             ' order, so FilterString is built as a sort expression here and in the branches below.
             dv = FilesDb.Select("", FilterString)
-        ElseIf GetCrc32Option(Me).Checked Then
+        ElseIf Me.opt_CRC32.Checked Then
             FilterString = ModuleLoader.DecryptString(18282)
-            If GetCFileExtCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18294)
-            If GetCDateTimeCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18306)
-            If GetCZipArchivesCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18328)
+            If Me.chk_cFileExt.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18294)
+            If Me.chk_cDateTime.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18306)
+            If Me.chk_cZipArchives.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18328)
             dv = FilesDb.Select("", FilterString & ModuleLoader.DecryptString(18340))
         ElseIf opt_MusicDuplicates.Checked = True Then
-            InvokeUpdateMp3WmaTags(Me)
+            UpdateMp3WmaTags()
             dv = FilesDb.Select("", ModuleLoader.DecryptString(18352))
         ElseIf opt_SameFileName.Checked = True Then
-            If GetSFileNameCheckBox(Me).Checked Then FilterString = ModuleLoader.DecryptString(18396)
+            If Me.chk_sFileName.Checked Then FilterString = ModuleLoader.DecryptString(18396)
             ' The separator is added only when a key is already present. If no box is checked, the
             ' sort stays empty and Select returns the rows unsorted.
-            If GetSFileExtCheckBox(Me).Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18418), "") & ModuleLoader.DecryptString(18424)
-            If GetSFileSizeCheckBox(Me).Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18434), "") & ModuleLoader.DecryptString(18440)
-            If GetSDateTimeCheckBox(Me).Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18452), "") & ModuleLoader.DecryptString(18458)
+            If Me.chk_sFileExt.Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18418), "") & ModuleLoader.DecryptString(18424)
+            If Me.chk_sFileSize.Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18434), "") & ModuleLoader.DecryptString(18440)
+            If Me.chk_sDateTime.Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18452), "") & ModuleLoader.DecryptString(18458)
             dv = FilesDb.Select("", FilterString)
         ElseIf opt_PatternDuplicates.Checked Then
             FilterString = ModuleLoader.DecryptString(18478)
-            If GetPFileExtCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18492)
-            If GetPFileSizeCheckBox(Me).Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18504)
+            If Me.chk_pFileExt.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18492)
+            If Me.chk_pFileSize.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18504)
             If chk_pDateTime.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18518)
             dv = FilesDb.Select("", FilterString)
         End If
@@ -126,20 +125,20 @@ Partial Public Class DupesFrm
         ' each search gets rows sorted for its own comparison.
         If opt_ByteByByte.Checked = True Then
             'Do a byte comparison of the files
-            InvokeSearchByteByByte(Me, Rows)
-        ElseIf GetCrc32Option(Me).Checked Then
-            InvokeSearchCrc32(Me, Rows)
+            SearchByteByByte(Rows)
+        ElseIf Me.opt_CRC32.Checked Then
+            SearchCrc32(Rows)
         ElseIf Me.opt_MusicDuplicates.Checked = True Then
-            InvokeSearchMp3orWma(Me, Rows)
+            SearchMp3orWma(Rows)
         ElseIf Me.opt_SameFileName.Checked = True Then
-            InvokeSearchSimilarNames(Me, Rows)
+            SearchSimilarNames(Rows)
         ElseIf Me.opt_PatternDuplicates.Checked = True Then
             PatternSearch(Rows)
         End If
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
-        GetTimer2(Me).Enabled = False
+        Me.Timer2.Enabled = False
         If DoCancel Then
             lblProgress.Text = ModuleLoader.DecryptString(18540)
         Else
@@ -147,22 +146,23 @@ Partial Public Class DupesFrm
         End If
         vFinish = Now
         lblTime.Text = (vFinish - vStart).ToString.Substring(0, (vFinish - vStart).ToString.LastIndexOf(":"c) + 3)
-        GetStatusLabel(Me).Text = ModuleLoader.DecryptString(18652) & CStr(vDupesCnt) & ModuleLoader.DecryptString(18694) & ConvertFileSizeAuto(Me, vDupesSize) & ModuleLoader.DecryptString(18754) & CStr(vTotalFiles) & ModuleLoader.DecryptString(18780) & CStr(vTotalFolders)
-        If GetThumbnail(Me).Checked Then
+        Me.lblStatus.Text = ModuleLoader.DecryptString(18652) & CStr(vDupesCnt) & ModuleLoader.DecryptString(18694) & ConvertFileSizeAuto(vDupesSize) & ModuleLoader.DecryptString(18754) & CStr(vTotalFiles) & ModuleLoader.DecryptString(18780) & CStr(vTotalFolders)
+        If Me.m_thumbnail.Checked Then
             ' Taller rows leave room for thumbnails.
-            GetResultList(Me).RowTemplate.Height = 60
+            Me.ResultList.RowTemplate.Height = 60
         Else
-            GetResultList(Me).RowTemplate.Height = 22
+            Me.ResultList.RowTemplate.Height = 22
         End If
         ' Layout is suspended while the grid binds to DupesDb.
-        GetResultList(Me).SuspendLayout()
-        GetResultList(Me).DataSource = DupesDb
-        GetResultList(Me).ResumeLayout()
-        InvokeAssignNames(Me)
-        SetControlsLocked(Me, True)
+        Me.ResultList.SuspendLayout()
+        Me.ResultList.DataSource = DupesDb
+        Me.ResultList.ResumeLayout()
+        AssignNames()
+        BackgroundWorker3.RunWorkerAsync()
+        LockCtls(True)
         FlushMemory()
         Status = ModuleLoader.DecryptString(18810)
-        GetResultList(Me).Refresh()
+        Me.ResultList.Refresh()
         If DupesDb.Rows.Count = 0 Then
             NewMsgBox(ModuleLoader.DecryptString(18826), vbOKOnly)
         End If

@@ -6,7 +6,6 @@ Imports IntelliLock.Licensing
 Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12
 
 
     ''' <summary>
@@ -24,7 +23,7 @@ Partial Public Class DupesFrm
 
         ' If the first licence information value is empty, the music and pattern modes are
         ' switched off and no search runs, whether the licence is evaluation or full.
-        If IsTrialRestricted(EvaluationMonitor.CurrentLicense) Then
+        If EvaluationMonitor.CurrentLicense.TrialRestricted Then
             If EvaluationMonitor.CurrentLicense.LicenseStatus = LicenseStatus.EvaluationMode Then
                 If EvaluationMonitor.CurrentLicense.LicenseInformation.GetByIndex(0).ToString = "" Then
                     Me.opt_MusicDuplicates.Enabled = False
@@ -70,17 +69,17 @@ Partial Public Class DupesFrm
                 ' Each later field is scored only while every earlier field still passes, so
                 ' tfiletot holds only the scores actually computed.
                 If Me.chk_mTitle.Checked And Dupes Then
-                    vSimilarity = GetSimilarity(vTable(I).Item("mTitle").ToString, vTable(X) _
-                                                .Item("mTitle").ToString)
+                    vSimilarity = GetSimilarity(vTable(I).Item("Title").ToString, vTable(X) _
+                                                .Item("Title").ToString)
 
-                    If vSimilarity < CDbl(Me.txt_Similarity.Value.ToString) Then Dupes = False
+                    If vSimilarity < CDbl(Me.txt_mTitle.Value.ToString) Then Dupes = False
                     vTemp = ControlChars.NewLine & vSimilarity
                     tfiletot = tfiletot + vSimilarity
                 End If
 
                 If Me.chk_mArtist.Checked And Dupes Then
-                    vSimilarity = GetSimilarity(vTable(I).Item("").ToString, vTable(X) _
-                                                .Item("").ToString)
+                    vSimilarity = GetSimilarity(vTable(I).Item("Artist").ToString, vTable(X) _
+                                                .Item("Artist").ToString)
 
                     If vSimilarity < Me.txt_mArtist.Value Then Dupes = False
                     vTemp = vTemp & "" & vSimilarity
@@ -88,8 +87,8 @@ Partial Public Class DupesFrm
                 End If
 
                 If Me.chk_mAlbum.Checked And Dupes Then
-                    vSimilarity = GetSimilarity(vTable(I).Item("").ToString, vTable(X) _
-                                                .Item("").ToString)
+                    vSimilarity = GetSimilarity(vTable(I).Item("Album").ToString, vTable(X) _
+                                                .Item("Album").ToString)
 
                     If vSimilarity < Me.txt_mAlbum.Value Then Dupes = False
                     vTemp = vTemp & "" & vSimilarity
@@ -114,7 +113,7 @@ Partial Public Class DupesFrm
 
                 vDupesCnt = vDupesCnt + 1
                 ' Only the matched rows add their size, not the base row of the group.
-                vDupesSize = vDupesSize + vTable(X).Item("FileSize")
+                vDupesSize = vDupesSize + vTable(X).Item("InternalSize")
                 vHit(X) = True
             Next
         Next
@@ -131,7 +130,7 @@ Partial Public Class DupesFrm
 
         vPart1 = ""
         vPart2 = ""
-        vPattern = Me.txt_Pattern.Text
+        vPattern = Me.txt_pPatern.Text
 
         ' cut everything before the pattern start
         vPos = 1

@@ -1,7 +1,6 @@
 Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12
 
 #Region " Windows Form Designer generated code "
 
@@ -12,15 +11,15 @@ Partial Public Class DupesFrm
         ' Only the first checked option in this order gets its headers; later cases are skipped
         ' even if also checked.
         Select Case True
-            Case YesRadio.Checked
+            Case opt_MusicDuplicates.Checked
                 SetColName("TAG_TITLE", "Title", 100)
                 SetColName("TAG_ARTIST", "Artist", 100)
                 DisableNormalColumns(True)
-            Case opt_totalBytes.Checked
-                SetColName("compare_totalbytes", ModuleQuicksort.comparead, 100)
+            Case opt_ByteByByte.Checked
+                SetColName("compare_totalbytes", Dictionary("comparead"), 100)
 
             Case opt_PatternDuplicates.Checked
-                SetColName("compare_data", ModuleQuicksort.comparead, 150)
+                SetColName("compare_data", Dictionary("comparead"), 150)
 
             Case YesContact.Checked
                 SetColName("Contact_first", "First name", 50)
@@ -87,6 +86,9 @@ Partial Public Class DupesFrm
         ColDetails(ColName).HeaderText = ColText
         ColDetails(ColName).Width = ColSize
         ColDetails = Nothing
+    End Sub
+
+    Private Sub DisableNormalColumns(ByVal Disable As Boolean)
     End Sub
 
     Private Function GetErrLine(ByVal ErrorMsg As String) As String

@@ -43,7 +43,7 @@ Partial Public Class DupesFrm
     ''' </summary>
     Public Sub Reset_To_Default_Settings(ByVal sender As System.Object, ByVal e As System.EventArgs)
         btn_tp1.PerformClick()
-        Form1.RestoreDefaultToolStripMenuItem.PerformClick()
+        RestoreDefaultToolStripMenuItem.PerformClick()
     End Sub
 
 
@@ -74,7 +74,7 @@ Private Sub donation_page_menu_Item_Click(ByVal sender As System.Object, ByVal e
         If e.KeyCode = Keys.Escape Then
             Dim cancel As New DialogResult
             ' Yes is the default button, so pressing Enter at the prompt confirms the stop.
-            cancel = MessageBoxEx.Show(Me, Localizer.ConfirmStopScan, _
+            cancel = MessageBox.Show(Me, Localizer.ConfirmStopScan, _
             Localizer.Confirm_Stop_Scan, MessageBoxButtons.YesNo, _
             MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
 
@@ -84,12 +84,12 @@ Private Sub donation_page_menu_Item_Click(ByVal sender As System.Object, ByVal e
                 ' cancel_method runs. Answering No leaves the scan and all four controls as they
                 ' were.
                 Me.m_scan.Enabled = True
-                Me.t_start.Enabled = True
+                Me.t_btn_Scan.Enabled = True
 
                 Me.m_cancel.Enabled = False
-                Me.t_cancel.Enabled = False
+                Me.t_btn_cancel.Enabled = False
 
-                cancel_method()
+                DoCancel = True
 
             End If
         End If
@@ -97,7 +97,7 @@ Private Sub donation_page_menu_Item_Click(ByVal sender As System.Object, ByVal e
 
     Private Sub License_Expired(ByVal sender As Object, ByVal e As EventArgs)
 
-        If License.TrialRestricted Then
+        If EvaluationMonitor.CurrentLicense.TrialRestricted Then
             'If license.TrialRestricted is True then this means that the trial period was restricted
             'by the realtime protection.
 

@@ -18,7 +18,6 @@ Partial Public Class DupesFrm
 
 #Region "Vars"
 #Region "Consts"
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = &HC
 
 #End Region
 #Region "SHShell"
@@ -69,7 +68,7 @@ Partial Public Class DupesFrm
 
     Private Sub m_scan_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        Scan()
+        Start_Scanning()
     End Sub
 
     Private Sub m_cancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -79,7 +78,7 @@ Partial Public Class DupesFrm
 
     Private Sub m_newSession_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        m_list.Items.Clear()
+        lst_Folders.Items.Clear()
         NewSession()
     End Sub
 

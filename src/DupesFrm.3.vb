@@ -5,7 +5,6 @@ Partial Public Class DupesFrm
 
 #Region " Variable Declarations "
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = &HC
 
 #End Region
 
@@ -26,13 +25,13 @@ Partial Public Class DupesFrm
         Try
             ' Controls are set to False while loading. Both the success path and the Catch
             ' block set them back to True, so any new exit path must do the same.
-            SetControlsLocked(Me, False)
+            LockCtls(False)
 
             ' The lists are cleared first so the file's entries replace the current ones
             ' instead of being appended.
             lst_Folders.Items.Clear()
-            GetExclusionsList(Me).Items.Clear()
-            InvokeResetCounters(Me)
+            Me.lst_Exclusions.Items.Clear()
+            ResetCounters()
 
             Status = Licensing.ModuleLoader.DecryptString(8404)
 
@@ -67,17 +66,17 @@ Partial Public Class DupesFrm
                 ' Same rule as the search folders: each excluded folder ends with "|", and the
                 ' final element is skipped.
                 For m_iLoopCount = 0 To UBound(m_dataArray) - 1
-                    GetExclusionsList(Me).Items.Add(m_dataArray(m_iLoopCount))
+                    Me.lst_Exclusions.Items.Add(m_dataArray(m_iLoopCount))
                 Next
 
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetSystemFilesCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_SystemFiles.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetHiddenFilesCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_HiddenFiles.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetMaskComboBox(Me).Text = m_dataArray(1)
+                Me.cmb_Mask.Text = m_dataArray(1)
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetDateOptionsComboBox(Me).Text = m_dataArray(1)
+                Me.cmb_DateOptions.Text = m_dataArray(1)
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
                 cmb_DateFrom.Text = m_dataArray(1)
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
@@ -85,9 +84,9 @@ Partial Public Class DupesFrm
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
                 cmb_DateTo.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetFileSize1TextBox(Me).Text = m_dataArray(1)
+                Me.txt_FileSize1.Text = m_dataArray(1)
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetFileSize2TextBox(Me).Text = m_dataArray(1)
+                Me.txt_FileSize2.Text = m_dataArray(1)
 
                 ' Search type
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
@@ -95,69 +94,69 @@ Partial Public Class DupesFrm
                 ' An unrecognized value leaves the current search type selected.
                 Select Case m_sSearchType
                     Case "1"
-                        GetByteByByteOption(Me).Checked = True
+                        Me.opt_ByteByByte.Checked = True
                     Case "2"
                         opt_CRC32.Checked = True
                     Case "3"
-                        GetMusicDuplicatesOption(Me).Checked = True
+                        Me.opt_MusicDuplicates.Checked = True
                     Case "4"
-                        GetSameFileNameOption(Me).Checked = True
+                        Me.opt_SameFileName.Checked = True
                     Case "5"
-                        GetPatternDuplicatesOption(Me).Checked = True
+                        Me.opt_PatternDuplicates.Checked = True
                 End Select
 
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetBFileNameCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_bFileName.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
                 ' CDec parses with the current culture and must fall within the control's
                 ' allowed range.
                 txt_bFileName.Value = CDec(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetBFileExtCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_bFileExt.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetBDateTimeCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_bDateTime.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetCFileNameCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_cFileName.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetCFileNameTextBox(Me).Value = CDec(m_dataArray(1))
+                Me.txt_cFileName.Value = CDec(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetCFileExtCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_cFileExt.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetCDateTimeCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_cDateTime.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetCZipArchivesCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_cZipArchives.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetMArtistCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_mArtist.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
                 txt_mArtist.Value = CDec(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetMTitleCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_mTitle.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
                 txt_mTitle.Value = CDec(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetMAlbumCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_mAlbum.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetMAlbumTextBox(Me).Value = CDec(m_dataArray(1))
+                Me.txt_mAlbum.Value = CDec(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetSFileNameCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_sFileName.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetSFileNameTextBox(Me).Value = CDec(m_dataArray(1))
+                Me.txt_sFileName.Value = CDec(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetSFileExtCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_sFileExt.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetSFileSizeCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_sFileSize.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
                 chk_sDateTime.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetPPatternTextBox(Me).Text = m_dataArray(1)
+                Me.txt_pPatern.Text = m_dataArray(1)
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetPFileExtCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_pFileExt.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetPFileSizeCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_pFileSize.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetPDateTimeCheckBox(Me).Checked = CBool(m_dataArray(1))
+                Me.chk_pDateTime.Checked = CBool(m_dataArray(1))
                 m_dataArray = m_sr.ReadLine.ToString.Split(CChar("="))
-                GetStatusLabel(Me).Text = m_dataArray(1)
+                Me.lblStatus.Text = m_dataArray(1)
 
                 ' Duplicate rows
                 m_iGrpCount = 0
@@ -170,7 +169,7 @@ Partial Public Class DupesFrm
                     ' middle of the load.
                     If m_iGrpCount Mod 100 = 0 Then
                         Application.DoEvents()
-                        GetProgressLabel(Me).Text = Licensing.ModuleLoader.DecryptString(8428) & CStr(m_iGrpCount)
+                        Me.lblProgress.Text = Licensing.ModuleLoader.DecryptString(8428) & CStr(m_iGrpCount)
                     End If
 
                     m_dataArray = m_sr.ReadLine.ToString.Split(CChar("|"))
@@ -179,13 +178,13 @@ Partial Public Class DupesFrm
                     dtrRow(Licensing.ModuleLoader.DecryptString(8494)) = Licensing.ModuleLoader.DecryptString(8516)
 
                     ' Columns 2 and up take the field with the same index, so each line needs
-                    ' at least as many fields as the table has columns, and at least 19
-                    ' because of index 18. A short line throws and ends the load.
+                    ' at least as many fields as the table has columns. A short line throws
+                    ' and ends the load.
                     For m_iLoopCount = 2 To DupesDb.Columns.Count - 1
                         If m_iLoopCount = 6 Then
-                            ' Column 6 is read from the file at path field 18 as it is now,
+                            ' Column 6 is read from the file at path field 4 as it is now,
                             ' not from the saved text.
-                            dtrRow(m_iLoopCount) = GetFileLastWriteTime(m_dataArray(18))
+                            dtrRow(m_iLoopCount) = IO.File.GetLastWriteTime(m_dataArray(4))
                         Else
                             dtrRow(m_iLoopCount) = m_dataArray(m_iLoopCount)
                         End If
@@ -209,17 +208,17 @@ Partial Public Class DupesFrm
             ResultList.SuspendLayout()
             ResultList.DataSource = DupesDb
             ResultList.ResumeLayout()
-            InvokeAssignNames(Me)
+            AssignNames()
 
             Status = Licensing.ModuleLoader.DecryptString(8522)
-            GetProgressLabel(Me).Text = Licensing.ModuleLoader.DecryptString(8538)
-            SetControlsLocked(Me, True)
-            InvokeFlushMemory(Me)
+            Me.lblProgress.Text = Licensing.ModuleLoader.DecryptString(8538)
+            LockCtls(True)
+            FlushMemory()
 
         Catch ex As Exception
-            GetProgressLabel(Me).Text = Licensing.ModuleLoader.DecryptString(8582) & Space(5)
+            Me.lblProgress.Text = Licensing.ModuleLoader.DecryptString(8582) & Space(5)
             Status = Licensing.ModuleLoader.DecryptString(8696)
-            SetControlsLocked(Me, True)
+            LockCtls(True)
             ' Inside this Catch, Err describes the same exception as ex.
             My.Forms.ErrorLog.WriteLog(CStr(Err.Number), Err.Description, Err.GetException.ToString, "")
             My.Forms.ErrorLog.ShowDialog()

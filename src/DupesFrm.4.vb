@@ -5,7 +5,6 @@ Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
 #Region " Code I Added (Not In Designer) "
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12
 #End Region
 
 #Region "Save Session"
@@ -19,86 +18,86 @@ Partial Public Class DupesFrm
         ' Leaves before any dialog is shown when this check returns True.
         If ModuleLoader.CheckModuleMarker(40) Then Exit Sub
         ' Clears the previous name so the dialog never offers the last saved path.
-        GetSaveFileDialog(Me).FileName = ""
-        GetSaveFileDialog(Me).Filter = ModuleLoader.DecryptString(8712)
+        Me.SaveFileDialog1.FileName = ""
+        Me.SaveFileDialog1.Filter = ModuleLoader.DecryptString(8712)
         ' On cancel, nothing is written and the control state is left unchanged.
-        If GetSaveFileDialog(Me).ShowDialog() = DialogResult.Cancel Then Exit Sub
+        If Me.SaveFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
         Try
             ' Called with False before writing and with True on both the success and the error
             ' path, so every exit after this point restores it.
-            SetControlsLocked(Me, False)
+            LockCtls(False)
             ' Using closes the file even when a write throws. Lines already written stay in
             ' the file.
-            Using O As New StreamWriter(CStr(GetSaveFileDialog(Me).FileName))
+            Using O As New StreamWriter(CStr(Me.SaveFileDialog1.FileName))
                 R = String.Empty
                 ' Every folder is followed by a separator, including the last. An empty list
                 ' gives an empty value, because a MaxCount of -1 skips the loop.
-                MaxCount = GetFoldersList(Me).Items.Count - 1
+                MaxCount = Me.lst_Folders.Items.Count - 1
                 For D = 0 To MaxCount
-                    R = CStr(R & GetFoldersList(Me).Items(D) & ModuleLoader.DecryptString(8786))
+                    R = CStr(R & Me.lst_Folders.Items(D) & ModuleLoader.DecryptString(8786))
                 Next
                 O.WriteLine(ModuleLoader.DecryptString(8792) & R)
-                O.WriteLine(ModuleLoader.DecryptString(8816) & CStr(GetSubFoldersCheckBox(Me).Checked))
+                O.WriteLine(ModuleLoader.DecryptString(8816) & CStr(Me.chk_SubFolders.Checked))
 
                 R = String.Empty
-                MaxCount = GetExclusionsList(Me).Items.Count - 1
+                MaxCount = Me.lst_Exclusions.Items.Count - 1
                 For D = 0 To MaxCount
-                    R = CStr(R & GetExclusionsList(Me).Items(D) & ModuleLoader.DecryptString(8842))
+                    R = CStr(R & Me.lst_Exclusions.Items(D) & ModuleLoader.DecryptString(8842))
                 Next
                 O.WriteLine(ModuleLoader.DecryptString(8848) & R)
 
                 'Start With Settings
-                O.WriteLine(ModuleLoader.DecryptString(8874) & CStr(GetSystemFilesCheckBox(Me).Checked))
+                O.WriteLine(ModuleLoader.DecryptString(8874) & CStr(Me.chk_SystemFiles.Checked))
                 O.WriteLine(ModuleLoader.DecryptString(8902) & CStr(chk_HiddenFiles.Checked))
-                O.WriteLine(ModuleLoader.DecryptString(8930) & GetMaskComboBox(Me).Text)
+                O.WriteLine(ModuleLoader.DecryptString(8930) & Me.cmb_Mask.Text)
                 O.WriteLine(ModuleLoader.DecryptString(8952) & cmb_DateOptions.Text)
-                O.WriteLine(ModuleLoader.DecryptString(8966) & GetDateFromComboBox(Me).Text)
-                O.WriteLine(ModuleLoader.DecryptString(8988) & GetDateToComboBox(Me).Text)
+                O.WriteLine(ModuleLoader.DecryptString(8966) & Me.cmb_DateFrom.Text)
+                O.WriteLine(ModuleLoader.DecryptString(8988) & Me.cmb_DateTo.Text)
                 O.WriteLine(ModuleLoader.DecryptString(9006) & CStr(cmb_DateTo.Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9030) & GetFileSize1TextBox(Me).Text)
-                O.WriteLine(ModuleLoader.DecryptString(9060) & GetFileSize2TextBox(Me).Text)
+                O.WriteLine(ModuleLoader.DecryptString(9030) & Me.txt_FileSize1.Text)
+                O.WriteLine(ModuleLoader.DecryptString(9060) & Me.txt_FileSize2.Text)
 
                 R = String.Empty
                 ' Only the first checked option is saved. If none is checked, the value after
                 ' the key is empty.
-                If GetByteByByteOption(Me).Checked Then
+                If Me.opt_ByteByByte.Checked Then
                     R = ModuleLoader.DecryptString(9086)
-                ElseIf GetCrc32Option(Me).Checked Then
+                ElseIf Me.opt_CRC32.Checked Then
                     R = ModuleLoader.DecryptString(9092)
-                ElseIf GetMusicDuplicatesOption(Me).Checked Then
+                ElseIf Me.opt_MusicDuplicates.Checked Then
                     R = ModuleLoader.DecryptString(9098)
-                ElseIf GetSameFileNameOption(Me).Checked Then
+                ElseIf Me.opt_SameFileName.Checked Then
                     R = ModuleLoader.DecryptString(9104)
-                ElseIf GetPatternDuplicatesOption(Me).Checked Then
+                ElseIf Me.opt_PatternDuplicates.Checked Then
                     R = ModuleLoader.DecryptString(9110)
                 End If
                 O.WriteLine(ModuleLoader.DecryptString(9116) & R)
 
                 O.WriteLine(ModuleLoader.DecryptString(9146) & CStr(chk_bFileName.Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9170) & GetBFileNameTextBox(Me).Value.ToString())
-                O.WriteLine(ModuleLoader.DecryptString(9208) & CStr(GetBFileExtCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9238) & CStr(GetBDateTimeCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9262) & CStr(GetCFileNameCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9286) & CStr(GetCFileNameTextBox(Me).Value))
+                O.WriteLine(ModuleLoader.DecryptString(9170) & Me.txt_bFileName.Value.ToString())
+                O.WriteLine(ModuleLoader.DecryptString(9208) & CStr(Me.chk_bFileExt.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9238) & CStr(Me.chk_bDateTime.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9262) & CStr(Me.chk_cFileName.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9286) & CStr(Me.txt_cFileName.Value))
                 O.WriteLine(ModuleLoader.DecryptString(9316) & CStr(chk_cFileExt.Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9346) & CStr(GetCDateTimeCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9370) & CStr(GetCZipArchivesCheckBox(Me).Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9346) & CStr(Me.chk_cDateTime.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9370) & CStr(Me.chk_cZipArchives.Checked))
                 O.WriteLine(ModuleLoader.DecryptString(9400) & CStr(chk_mArtist.Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9420) & CStr(GetMArtistTextBox(Me).Value))
-                O.WriteLine(ModuleLoader.DecryptString(9454) & CStr(GetMTitleCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9472) & CStr(GetMTitleTextBox(Me).Value))
-                O.WriteLine(ModuleLoader.DecryptString(9504) & CStr(GetMAlbumCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9522) & CStr(GetMAlbumTextBox(Me).Value))
-                O.WriteLine(ModuleLoader.DecryptString(9554) & CStr(GetSFileNameCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9578) & CStr(GetSFileNameTextBox(Me).Value))
+                O.WriteLine(ModuleLoader.DecryptString(9420) & CStr(Me.txt_mArtist.Value))
+                O.WriteLine(ModuleLoader.DecryptString(9454) & CStr(Me.chk_mTitle.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9472) & CStr(Me.txt_mTitle.Value))
+                O.WriteLine(ModuleLoader.DecryptString(9504) & CStr(Me.chk_mAlbum.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9522) & CStr(Me.txt_mAlbum.Value))
+                O.WriteLine(ModuleLoader.DecryptString(9554) & CStr(Me.chk_sFileName.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9578) & CStr(Me.txt_sFileName.Value))
                 O.WriteLine(ModuleLoader.DecryptString(9616) & CStr(chk_sFileExt.Checked))
                 O.WriteLine(ModuleLoader.DecryptString(9646) & CStr(chk_sFileSize.Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9670) & CStr(GetSDateTimeCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9702) & GetPPatternTextBox(Me).Text)
-                O.WriteLine(ModuleLoader.DecryptString(9722) & CStr(GetPFileExtCheckBox(Me).Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9670) & CStr(Me.chk_sDateTime.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9702) & Me.txt_pPatern.Text)
+                O.WriteLine(ModuleLoader.DecryptString(9722) & CStr(Me.chk_pFileExt.Checked))
                 O.WriteLine(ModuleLoader.DecryptString(9752) & CStr(chk_pFileSize.Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9784) & CStr(GetPDateTimeCheckBox(Me).Checked))
-                O.WriteLine(ModuleLoader.DecryptString(9808) & GetStatusLabel(Me).Text)
+                O.WriteLine(ModuleLoader.DecryptString(9784) & CStr(Me.chk_pDateTime.Checked))
+                O.WriteLine(ModuleLoader.DecryptString(9808) & Me.lblStatus.Text)
 
                 'Start Saving Dupe Info
                 MaxCount = DupesDb.Rows.Count - 1
@@ -113,7 +112,7 @@ Partial Public Class DupesFrm
                     ' and 200.
                     If Y2 Mod 100 = 0 Then
                         Application.DoEvents()
-                        GetProgressLabel(Me).Text = ModuleLoader.DecryptString(9826) & CStr(Y2) & ModuleLoader.DecryptString(9892) & CStr(DupesDb.Rows.Count - 1) & ModuleLoader.DecryptString(9898)
+                        Me.lblProgress.Text = ModuleLoader.DecryptString(9826) & CStr(Y2) & ModuleLoader.DecryptString(9892) & CStr(DupesDb.Rows.Count - 1) & ModuleLoader.DecryptString(9898)
                     End If
                     R = String.Empty
                     MaxCount2 = DupesDb.Columns.Count - 1
@@ -126,14 +125,14 @@ Partial Public Class DupesFrm
                 Next
             End Using
 
-            GetProgressLabel(Me).Text = ModuleLoader.DecryptString(9910)
-            SetControlsLocked(Me, True)
+            Me.lblProgress.Text = ModuleLoader.DecryptString(9910)
+            LockCtls(True)
         Catch ms As Exception
             ' Writes the details to the error log instead of rethrowing, so a failed save only
             ' changes the progress label.
             My.Forms.ErrorLog.WriteLog(CStr(Err.Number), Err.Description, Err.GetException().ToString(), "")
-            GetProgressLabel(Me).Text = ModuleLoader.DecryptString(9966) & Space(5)
-            SetControlsLocked(Me, True)
+            Me.lblProgress.Text = ModuleLoader.DecryptString(9966) & Space(5)
+            LockCtls(True)
         End Try
     End Sub
 
@@ -145,7 +144,7 @@ Partial Public Class DupesFrm
 
 #Region "Export"
     Private Sub m_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GetExportForm(My.Forms).ShowDialog()
+        My.Forms.ExportFrm.ShowDialog()
     End Sub
 #End Region
 
@@ -192,7 +191,7 @@ Partial Public Class DupesFrm
 
 #Region "Preview"
     Private Sub m_preview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_preview.Click
-        ShowPreview(GetPreviewTarget(Me))
+        Me.btn_Preview.PerformClick()
     End Sub
 #End Region
 
@@ -200,10 +199,10 @@ Partial Public Class DupesFrm
     Private Sub m_AlwaysOnTop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The menu check is flipped first, and both TopMost and the saved setting are taken
         ' from it, so all three always agree.
-        GetAlwaysOnTopMenuItem(Me).Checked = Not GetAlwaysOnTopMenuItem(Me).Checked
-        Me.TopMost = GetAlwaysOnTopMenuItem(Me).Checked
+        Me.m_AlwaysOnTop.Checked = Not Me.m_AlwaysOnTop.Checked
+        Me.TopMost = Me.m_AlwaysOnTop.Checked
 
-        SetAlwaysOnTopSetting(My.Settings, GetAlwaysOnTopMenuItem(Me).Checked)
+        My.Settings.AlwaysOnTop = (Me.m_AlwaysOnTop.Checked)
     End Sub
 #End Region
 

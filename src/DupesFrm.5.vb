@@ -3,7 +3,6 @@ Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-    Const SEE_MASK_INVOKEIDLIST As Integer = 12
 
     Private Sub m_grp_color1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ColorDialog1.ShowDialog()
@@ -11,7 +10,7 @@ Partial Public Class DupesFrm
             m_grp_color1.Image = CreateBoxImg(ColorDialog1.Color, 0)
             m_grp_color2.Image = CreateBoxImg(ColorDialog1.Color, 0)
 
-            Grp_BackColor = ColorDialog1.Color
+            m_grp_color1.BackColor = ColorDialog1.Color
         Else
             MsgBox(Dictionary("Duplicates_L87"), MsgBoxStyle.OkOnly, dictionary("Duplicates_L38"))
         End If
@@ -24,7 +23,7 @@ Partial Public Class DupesFrm
             m_grp_color2.Image = CreateBoxImg(ColorDialog1.Color, 0)
             m_grp_color1.Image = CreateBoxImg(ColorDialog1.Color, 0)
 
-            Grp_BackColor = ColorDialog1.Color
+            m_grp_color2.BackColor = ColorDialog1.Color
         Else
 
             MsgBox(Dictionary("Duplicates_L87"), MsgBoxStyle.OkOnly, dictionary("Duplicates_L38"))
@@ -41,7 +40,7 @@ Partial Public Class DupesFrm
         m_ShowInMB.Checked = False
         m_ShowInBytes.Checked = False
         m_Automatic.Checked = True
-        btnFileSize.Text = dictionary("ButtonText_AutomaticSize")
+        m_FileSizeFormat.Text = dictionary("ButtonText_AutomaticSize")
         FileSizeFormat = 1
         ' Refresh redraws the grid so its cells are drawn again with the new FileSizeFormat.
         ResultList.Refresh()
@@ -76,7 +75,7 @@ Partial Public Class DupesFrm
         m_ShowInMB.Checked = False
         m_ShowInBytes.Checked = False
         m_Automatic.Checked = False
-        btnFileSize.Text = dictionary("ButtonText_ShowInKB")
+        m_FileSizeFormat.Text = dictionary("ButtonText_ShowInKB")
         FileSizeFormat = 4
         ResultList.Refresh()
         ResultList.Sort(ResultList.Columns(5), System.ComponentModel.ListSortDirection.Ascending)
@@ -94,7 +93,7 @@ Partial Public Class DupesFrm
     End Sub
     Private Sub m_ErrorLog_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ErrorLogFrm.ShowDialog()
+        ErrorLog.ShowDialog()
     End Sub
     ''' <summary>
     ''' Forwards to the Buy Now item so both menu entries share one purchase path.
@@ -117,7 +116,7 @@ Partial Public Class DupesFrm
         End If
     End Sub
 
-    Private Sub m_faq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_Faq.Click
+    Private Sub m_faq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FaqItem.Click
         Dim webAddress As String = Licensing.ModuleLoader.DecryptString(10356)
         Process.Start(webAddress)
 
@@ -147,11 +146,11 @@ Partial Public Class DupesFrm
     End Sub
 
     Private Sub m_AboutUs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        AboutUsFrm.ShowDialog()
+        AboutBox.ShowDialog()
 
     End Sub
     Private Sub m_DeActivate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        LicenseExpiredFrm.ShowDialog()
+        De_Activate_Frm.ShowDialog()
 
     End Sub
     ''' <summary>
@@ -159,17 +158,17 @@ Partial Public Class DupesFrm
     ''' in one handler.
     ''' </summary>
     Private Sub t_btn_Scan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        m_Scan.PerformClick()
+        m_scan.PerformClick()
     End Sub
     Private Sub t_btn_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        m_Cancel.PerformClick()
+        m_cancel.PerformClick()
     End Sub
     ''' <summary>
     ''' Restricted trial licences that are not in evaluation mode get one message. Other licences
     ''' get a different message unless they are fully licensed.
     ''' </summary>
     Private Sub t_Rename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If IsTrialRestricted(EvaluationMonitor.CurrentLicense) Then
+        If EvaluationMonitor.CurrentLicense.TrialRestricted Then
             If Not (EvaluationMonitor.CurrentLicense.LicenseStatus = IntelliLock.Licensing.LicenseStatus.EvaluationMode) Then
                 NewMsgBox(Licensing.ModuleLoader.DecryptString(10712), 0)
             End If
@@ -185,7 +184,7 @@ Partial Public Class DupesFrm
     End Sub
     Private Sub t_copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If IsTrialRestricted(EvaluationMonitor.CurrentLicense) Then
+        If EvaluationMonitor.CurrentLicense.TrialRestricted Then
             If Not (EvaluationMonitor.CurrentLicense.LicenseStatus = IntelliLock.Licensing.LicenseStatus.EvaluationMode) Then
                 NewMsgBox(Licensing.ModuleLoader.DecryptString(10740), 0)
             End If
@@ -202,7 +201,7 @@ Partial Public Class DupesFrm
     End Sub
     Private Sub t_move_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If IsTrialRestricted(EvaluationMonitor.CurrentLicense) Then
+        If EvaluationMonitor.CurrentLicense.TrialRestricted Then
             If Not (EvaluationMonitor.CurrentLicense.LicenseStatus = IntelliLock.Licensing.LicenseStatus.EvaluationMode) Then
                 NewMsgBox(Licensing.ModuleLoader.DecryptString(10780), 0)
             End If
@@ -217,7 +216,7 @@ Partial Public Class DupesFrm
         Move_Frm.Dispose()
     End Sub
     Private Sub t_delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If IsTrialRestricted(EvaluationMonitor.CurrentLicense) Then
+        If EvaluationMonitor.CurrentLicense.TrialRestricted Then
             If Not (EvaluationMonitor.CurrentLicense.LicenseStatus = IntelliLock.Licensing.LicenseStatus.EvaluationMode) Then
                 NewMsgBox(Licensing.ModuleLoader.DecryptString(10820), 0)
             End If
@@ -241,7 +240,7 @@ Partial Public Class DupesFrm
         If btn_tp1.Checked Then
             ' The arrow points toward where the collapsed or expanded pane would move in the
             ' current layout. Up and down are used for the top layout.
-            If kryptonSplitContainer2.Panel2Collapsed Then
+            If Split2.Panel2Collapsed Then
                 btn_Preview.Type = PaletteButtonSpecStyle.ArrowUp
             Else
                 btn_Preview.Type = PaletteButtonSpecStyle.ArrowDown
@@ -249,17 +248,17 @@ Partial Public Class DupesFrm
             ' btn_tp2 is always set to the opposite of btn_tp1, so the two layout buttons act as a
             ' pair.
             btn_tp2.Checked = False
-            kryptonSplitContainer2.Orientation = Orientation.Horizontal
+            Split2.Orientation = Orientation.Horizontal
             grp_Preview.HeaderPositionPrimary = VisualOrientation.Top
         Else
             ' Left and right arrows match the side-by-side layout.
-            If kryptonSplitContainer2.Panel2Collapsed Then
+            If Split2.Panel2Collapsed Then
                 btn_Preview.Type = PaletteButtonSpecStyle.ArrowLeft
             Else
                 btn_Preview.Type = PaletteButtonSpecStyle.ArrowRight
             End If
             btn_tp2.Checked = True
-            kryptonSplitContainer2.Orientation = Orientation.Vertical
+            Split2.Orientation = Orientation.Vertical
             grp_Preview.HeaderPositionPrimary = VisualOrientation.Left
         End If
 

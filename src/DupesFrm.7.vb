@@ -3,7 +3,6 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class DupesFrm
     Inherits KryptonForm
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12
 
     'a datarow object to hold a row in the dupesdb
 
@@ -57,7 +56,7 @@ Partial Public Class DupesFrm
         Do
 
             'if the current datarow starts a new group
-            If intGroupNo <> CInt(DupesDb.Rows(intRowNo)("Tag")) Then
+            If intGroupNo <> CInt(DupesDb.Rows(intRowNo)("Grp")) Then
 
                 'if the previous group has rows, unmark its oldest file
                 If dtbSameFilenameRows.Rows.Count > 0 Then
@@ -75,12 +74,12 @@ Partial Public Class DupesFrm
                     intMarkedCounter = intMarkedCounter - 1
 
                     'remove the filesize from the total filesize
-                    dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("FileSize")
+                    dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("InternalSize")
 
                 End If
 
                 'remember the new group and empty the group table
-                intGroupNo = CInt(DupesDb.Rows(intRowNo)("Tag"))
+                intGroupNo = CInt(DupesDb.Rows(intRowNo)("Grp"))
                 ' Must come after the unmarking, or the rows of the finished group would mix with
                 ' the new one.
                 dtbSameFilenameRows.Clear()
@@ -89,7 +88,7 @@ Partial Public Class DupesFrm
 
             'add the current datarow to the group table
             dtrRow = dtbSameFilenameRows.NewRow
-            dtrRow("DateModified") = DupesDb.Rows(intRowNo)("DateModified")
+            dtrRow("DateModified") = DupesDb.Rows(intRowNo)("Modified")
             dtrRow("RowNo") = intRowNo
             dtbSameFilenameRows.Rows.Add(dtrRow)
 
@@ -98,7 +97,7 @@ Partial Public Class DupesFrm
             intMarkedCounter = intMarkedCounter + 1
 
             'add the filesize to the total filesize
-            dblTotalFileSize = dblTotalFileSize + DupesDb.Rows(intRowNo)("FileSize")
+            dblTotalFileSize = dblTotalFileSize + DupesDb.Rows(intRowNo)("InternalSize")
 
             'next datarow
             intRowNo = intRowNo + 1
@@ -117,7 +116,7 @@ Partial Public Class DupesFrm
             intMarkedCounter = intMarkedCounter - 1
 
             'remove the filesize from the total filesize
-            dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("FileSize")
+            dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("InternalSize")
 
         End If
 
@@ -174,7 +173,7 @@ Partial Public Class DupesFrm
         Do
 
             'if the current datarow starts a new group
-            If intGroupNo <> CInt(DupesDb.Rows(intRowNo)("Tag")) Then
+            If intGroupNo <> CInt(DupesDb.Rows(intRowNo)("Grp")) Then
 
                 'if the previous group has rows, unmark its largest file
                 If dtbSameFilenameRows.Rows.Count > 0 Then
@@ -189,19 +188,19 @@ Partial Public Class DupesFrm
                     intMarkedCounter = intMarkedCounter - 1
 
                     'remove the filesize from the total filesize
-                    dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("FileSize")
+                    dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("InternalSize")
 
                 End If
 
                 'remember the new group and empty the group table
-                intGroupNo = CInt(DupesDb.Rows(intRowNo)("Tag"))
+                intGroupNo = CInt(DupesDb.Rows(intRowNo)("Grp"))
                 dtbSameFilenameRows.Clear()
 
             End If
 
             'add the current datarow to the group table
             dtrRow = dtbSameFilenameRows.NewRow
-            dtrRow("FileSize") = DupesDb.Rows(intRowNo)("FileSize")
+            dtrRow("FileSize") = DupesDb.Rows(intRowNo)("InternalSize")
             dtrRow("RowNo") = intRowNo
             dtbSameFilenameRows.Rows.Add(dtrRow)
 
@@ -210,7 +209,7 @@ Partial Public Class DupesFrm
             intMarkedCounter = intMarkedCounter + 1
 
             'add the filesize to the total filesize
-            dblTotalFileSize = dblTotalFileSize + DupesDb.Rows(intRowNo)("FileSize")
+            dblTotalFileSize = dblTotalFileSize + DupesDb.Rows(intRowNo)("InternalSize")
 
             'next datarow
             intRowNo = intRowNo + 1
@@ -228,7 +227,7 @@ Partial Public Class DupesFrm
             intMarkedCounter = intMarkedCounter - 1
 
             'remove the filesize from the total filesize
-            dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("FileSize")
+            dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("InternalSize")
 
         End If
 
@@ -285,7 +284,7 @@ Partial Public Class DupesFrm
         Do
 
             'if the current datarow starts a new group
-            If intGroupNo <> CInt(DupesDb.Rows(intRowNo)("Tag")) Then
+            If intGroupNo <> CInt(DupesDb.Rows(intRowNo)("Grp")) Then
 
                 'if the previous group has rows, unmark its smallest file
                 If dtbSameFilenameRows.Rows.Count > 0 Then
@@ -298,19 +297,19 @@ Partial Public Class DupesFrm
                     intMarkedCounter = intMarkedCounter - 1
 
                     'remove the filesize from the total filesize
-                    dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("FileSize")
+                    dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("InternalSize")
 
                 End If
 
                 'remember the new group and empty the group table
-                intGroupNo = CInt(DupesDb.Rows(intRowNo)("Tag"))
+                intGroupNo = CInt(DupesDb.Rows(intRowNo)("Grp"))
                 dtbSameFilenameRows.Clear()
 
             End If
 
             'add the current datarow to the group table
             dtrRow = dtbSameFilenameRows.NewRow
-            dtrRow("FileSize") = DupesDb.Rows(intRowNo)("FileSize")
+            dtrRow("FileSize") = DupesDb.Rows(intRowNo)("InternalSize")
             dtrRow("RowNo") = intRowNo
             dtbSameFilenameRows.Rows.Add(dtrRow)
 
@@ -319,7 +318,7 @@ Partial Public Class DupesFrm
             intMarkedCounter = intMarkedCounter + 1
 
             'add the filesize to the total filesize
-            dblTotalFileSize = dblTotalFileSize + DupesDb.Rows(intRowNo)("FileSize")
+            dblTotalFileSize = dblTotalFileSize + DupesDb.Rows(intRowNo)("InternalSize")
 
             'next datarow
             intRowNo = intRowNo + 1
@@ -337,7 +336,7 @@ Partial Public Class DupesFrm
             intMarkedCounter = intMarkedCounter - 1
 
             'remove the filesize from the total filesize
-            dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("FileSize")
+            dblTotalFileSize = dblTotalFileSize - DupesDb.Rows(intGroupRowNo)("InternalSize")
 
         End If
 

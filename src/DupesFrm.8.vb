@@ -4,7 +4,6 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class DupesFrm
     Inherits KryptonForm
 
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12
 
 #Region "List box mark Folders"
     Private Sub btn_tMarkFolders_Click(sender As Object, e As EventArgs)
@@ -22,7 +21,7 @@ Partial Public Class DupesFrm
             End If
         Next
 
-        CalculateMarked()
+        CalcMarked()
     End Sub
 
     Private Sub btn_tMarkSubFolders_Click(sender As Object, e As EventArgs)
@@ -39,7 +38,7 @@ Partial Public Class DupesFrm
             End If
         Next
 
-        CalculateMarked()
+        CalcMarked()
     End Sub
 
 #End Region

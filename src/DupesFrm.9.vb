@@ -6,7 +6,6 @@ Partial Public Class DupesFrm
     Inherits KryptonForm
 
 #Region "Declarations"
-    Private Const SEE_MASK_INVOKEIDLIST As Integer = 12
     'Database
 
 #End Region
@@ -52,14 +51,14 @@ Partial Public Class DupesFrm
 
         ' LstGrp is already updated, so the cleared previews stay empty until a different group is
         ' entered.
-        If PreviewGroup.Collapsed = True Then
+        If grp_Preview.Collapsed = True Then
             Flow_Preview.ResumeLayout()
             Exit Sub
         End If
         FlushMemory()
 
         Try
-            Dim rows1() As System.Data.DataRow = DupesDb.Select("id = " & CStr(iGroup))
+            Dim rows1() As System.Data.DataRow = DupesDb.Select("Grp = " & CStr(iGroup))
             For irows = 0 To rows1.Length - 1
                 ' At most thirteen previews are shown, for rows 0 to 12.
                 If irows > 12 Then Exit For
@@ -76,10 +75,10 @@ Partial Public Class DupesFrm
                         ' Autostart is turned off before the URL is set, so the file loads without
                         ' playing.
                         vPlayers(irows).settings.autoStart = False
-                        vPlayers(irows).URL = CStr(rows1(irows)("Path"))
+                        vPlayers(irows).URL = CStr(rows1(irows)("FullName"))
                         ToolTip1.IsBalloon = True
                         ToolTip1.ToolTipTitle = "Media"
-                        ToolTip1.SetToolTip(vPlayers(irows), CStr(rows1(irows)("Path")))
+                        ToolTip1.SetToolTip(vPlayers(irows), CStr(rows1(irows)("FullName")))
                         ToolTip1.Active = True
                     Case "image-type-01", "image-type-02", "image-type-03", "image-type-04", "image-type-05", "image-type-06", "image-type-07", "image-type-08", "image-type-09", "image-type-10"
                         ' Sized to the whole group so slot irows exists for any image row, and
@@ -90,7 +89,7 @@ Partial Public Class DupesFrm
                         vPics(irows).SizeMode = PictureBoxSizeMode.StretchImage
                         ' Image.FromFile keeps the file locked until disposed, so only the
                         ' thumbnail copy is kept.
-                        tmpimage = Image.FromFile(rows1(irows)("Path").ToString)
+                        tmpimage = Image.FromFile(rows1(irows)("FullName").ToString)
                         vPics(irows).Image = tmpimage.GetThumbnailImage(CInt(pWidht), CInt(pHieght), Nothing, imageHandle)
                         tmpimage.Dispose()
                         vPics(irows).Height = CInt(pHieght)
@@ -98,7 +97,7 @@ Partial Public Class DupesFrm
                         Flow_Preview.Controls.Add(vPics(irows))
                         ToolTip1.IsBalloon = True
                         ToolTip1.ToolTipTitle = "Picture"
-                        ToolTip1.SetToolTip(vPics(irows), rows1(irows)("Path").ToString)
+                        ToolTip1.SetToolTip(vPics(irows), rows1(irows)("FullName").ToString)
                         ToolTip1.Active = True
                 End Select
             Next
@@ -117,10 +116,10 @@ Partial Public Class DupesFrm
         If ResultList.Columns("Check").Index <> e.ColumnIndex Then Exit Sub
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
         Dim I As Integer
-        I = CInt(ResultList.Rows(e.RowIndex).Cells(7).Value)
-        ' The column 7 value is used as an index into DupesDb.Rows.
-        DupesDb.Rows(I)("Check") = Not DupesDb.Rows(I)("Check")
-        CalculateMarked()
+        I = CInt(ResultList.Rows(e.RowIndex).Cells(1).Value)
+        ' The column 1 value is used as an index into DupesDb.Rows.
+        DupesDb.Rows(I)("Marked") = Not CBool(DupesDb.Rows(I)("Marked"))
+        CalcMarked()
     End Sub
 
     Private Sub ResultList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -129,16 +128,16 @@ Partial Public Class DupesFrm
         Dim itm As Object
         ' Each selected row is flipped on its own, so a mixed selection stays mixed.
         For Each itm In ResultList.SelectedRows
-            Row = CInt(ResultList.Rows(CInt(itm.Index)).Cells(7).Value)
-            DupesDb.Rows(Row)("Check") = Not DupesDb.Rows(Row)("Check")
+            Row = CInt(ResultList.Rows(CInt(itm.Index)).Cells(1).Value)
+            DupesDb.Rows(Row)("Marked") = Not CBool(DupesDb.Rows(Row)("Marked"))
         Next
-        CalculateMarked()
+        CalcMarked()
     End Sub
 
 
     Private Sub ResultList_CellMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
         If e.RowIndex < 0 Then Exit Sub
-        btnFiles.PerformClick()
+        btn_OpenFile.PerformClick()
     End Sub
     Private Sub ResultList_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
         ' Cancelling suppresses the grid's default data error dialog.

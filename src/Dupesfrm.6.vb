@@ -16,25 +16,24 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class DupesFrm
     Inherits KryptonForm
 
-    Const SEE_MASK_INVOKEIDLIST As Integer = &HC
 
 #Region "Buttons - Tab 2"
 
     Private Sub btn_tp2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If sGrpHead.Visible Then btn_tp2.ButtonSpecs(0).Style = PaletteButtonSpecStyle.ArrowDown Else btn_tp2.ButtonSpecs(0).Style = PaletteButtonSpecStyle.ArrowUp
+        If grp_Preview.Visible Then btn_Preview.Style = PaletteButtonSpecStyle.ArrowDown Else btn_Preview.Style = PaletteButtonSpecStyle.ArrowUp
 
         ' With no data, the head panel is not toggled. Only the left arrow is shown as a hint.
         Select Case ((ResultList.DataSource Is Nothing) Or (ResultList.Rows.Count = 0))
             Case True 'display hint before opening head part
-                btn_tp2.ButtonSpecs(0).Style = PaletteButtonSpecStyle.ArrowLeft
+                btn_Preview.Style = PaletteButtonSpecStyle.ArrowLeft
             Case Else
-                Select Case sGrpHead.Visible
+                Select Case grp_Preview.Visible
                     Case True 'align side by side
-                        sGrpHead.Visible = False
-                        btn_tp2.ButtonSpecs(0).Style = PaletteButtonSpecStyle.ArrowRight
+                        grp_Preview.Visible = False
+                        btn_Preview.Style = PaletteButtonSpecStyle.ArrowRight
                     Case False
-                        btn_tp2.ButtonSpecs(0).Style = PaletteButtonSpecStyle.ArrowUp
-                        sGrpHead.Visible = True
+                        btn_Preview.Style = PaletteButtonSpecStyle.ArrowUp
+                        grp_Preview.Visible = True
                 End Select
         End Select
     End Sub
@@ -44,19 +43,19 @@ Partial Public Class DupesFrm
 #Region "Buttons - Export, Rename, Copy, Move, Delete"
 
     Private Sub t_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ShowFormDialog(GetExportForm(GetAppForms()))
+        My.Forms.ExportFrm.ShowDialog()
     End Sub
     Private Sub btn_fileRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ClickToolStripItem(GetRenameTool(Me)) 'rename
+        Me.t_Rename.PerformClick() 'rename
     End Sub
     Private Sub btn_Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ClickToolStripItem(GetCopyTool(Me)) 'copy
+        Me.t_copy.PerformClick() 'copy
     End Sub
     Private Sub btn_Move_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ClickToolStripItem(GetMoveTool(Me)) 'move
+        Me.t_move.PerformClick() 'move
     End Sub
     Private Sub btn_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ClickToolStripItem(GetDeleteTool(Me)) 'delete
+        Me.t_delete.PerformClick() 'delete
     End Sub
 
 #End Region
@@ -77,16 +76,16 @@ Partial Public Class DupesFrm
         ' With no rows, both totals stay zero and the status line is still refreshed.
         If DupesDb.Rows.Count > 0 Then
             For ix = 0 To DupesDb.Rows.Count - 1
-                If DupesDb.Rows(ix).Item("Selected") = True Then
+                If DupesDb.Rows(ix).Item("Marked") = True Then
                     mCnt += 1
                     ' Filesize is converted to Long, so a row with no size in that column makes
                     ' the conversion fail.
-                    TotFileSize += CLng(DupesDb.Rows(ix).Item("Filesize"))
+                    TotFileSize += CLng(DupesDb.Rows(ix).Item("InternalSize"))
                 End If
             Next
         End If
 
-        sMeu.SetMsg(CStr(mCnt), TotalMarked, TotFileSize)
+        lblProgress.Text = "Marked: " & CStr(mCnt) & " Duplicates Total: " & ConvertFileSizeAuto(TotFileSize)
         ResultList.Refresh()
     End Sub
 
@@ -96,7 +95,7 @@ Partial Public Class DupesFrm
         Dim curRow As Integer
         If DupesDb.Rows.Count > 0 Then
             For curRow = 0 To DupesDb.Rows.Count - 1
-                DupesDb.Rows(curRow).Item("Selected") = False
+                DupesDb.Rows(curRow).Item("Marked") = False
             Next
         End If
         Call CalcMarked()
@@ -111,7 +110,7 @@ Partial Public Class DupesFrm
                 For curRow = 0 To DupesDb.Rows.Count - 1
                     ' CBool fails on an empty value, so every row needs a Boolean in Selected
                     ' before it can be inverted.
-                    DupesDb.Rows(curRow).Item("Selected") = Not CBool(DupesDb.Rows(curRow).Item("Selected"))
+                    DupesDb.Rows(curRow).Item("Marked") = Not CBool(DupesDb.Rows(curRow).Item("Marked"))
                 Next
             End If
         End With
@@ -119,7 +118,7 @@ Partial Public Class DupesFrm
     End Sub
 
     Private Sub btn_tMarkAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ClickContextMenuItem(GetContextMenuItem2(Me))
+        Me.KryptonContextMenuItem2.PerformClick()
     End Sub
 
 
@@ -158,11 +157,11 @@ Partial Public Class DupesFrm
 #Region "Buttons - Tab 3"
 
     Private Sub mnu_AdvMarking_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ShowContextMenu(GetContextMenu1(Me), GetAdvMarkingMenu(Me), KryptonContextMenuPositionH.Before, KryptonContextMenuPositionV.Below)
+        KryptonContextMenu1.Show(mnu_AdvMarking, KryptonContextMenuPositionH.Before, KryptonContextMenuPositionV.Below)
     End Sub
 
     Private Sub mnu_AdvMarking_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs)
-        ShowContextMenu(GetContextMenu1(Me), GetAdvMarkingMenu(Me), KryptonContextMenuPositionH.Before, KryptonContextMenuPositionV.Below)
+        KryptonContextMenu1.Show(mnu_AdvMarking, KryptonContextMenuPositionH.Before, KryptonContextMenuPositionV.Below)
     End Sub
 
     Private Sub mnu_MarkAllOlderFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -194,7 +193,7 @@ Partial Public Class DupesFrm
         For ix = 0 To ResultList.Rows.Count - 1
             ' A group is only known to be complete when the next row has a different Samplegroup,
             ' so each group is settled one row late.
-            If iGroup <> CInt(DupesDb.Rows(ix).Item("Samplegroup")) Then 'new group!
+            If iGroup <> CInt(DupesDb.Rows(ix).Item("Grp")) Then 'new group!
                 If ddt.Rows.Count > 0 Then
                     'keep the first file of the sorted group unmarked
                     rows = ddt.Select("", Licensing.ModuleLoader.DecryptString(11318))
@@ -203,7 +202,7 @@ Partial Public Class DupesFrm
                     iMarkCnt -= 1
                     dSize = CDbl(dSize - DupesDb.Rows(iHitIndex).Item(Licensing.ModuleLoader.DecryptString(11380)))
                 End If
-                iGroup = CInt(DupesDb.Rows(ix).Item("Samplegroup"))
+                iGroup = CInt(DupesDb.Rows(ix).Item("Grp"))
                 ' The buffer holds one group at a time, so it is cleared after the previous group
                 ' is settled.
                 ddt.Clear()
@@ -211,7 +210,7 @@ Partial Public Class DupesFrm
 
             'add rows into data table for sorting
             dtrRow = ddt.NewRow()
-            dtrRow.Item("fdate") = DupesDb.Rows(ix).Item("Filedate")
+            dtrRow.Item("fdate") = DupesDb.Rows(ix).Item("Modified")
             dtrRow.Item("index") = ix
             ddt.Rows.Add(dtrRow)
 
@@ -235,9 +234,9 @@ Partial Public Class DupesFrm
 
         ' This writes its own count and size to the progress label. It does not call CalcMarked,
         ' so mCnt and TotFileSize keep their previous values.
-        GetProgressLabel(Me).Text = Licensing.ModuleLoader.DecryptString(11604) & CStr(iMarkCnt) & Licensing.ModuleLoader.DecryptString(11650) & ConvertFileSizeAuto(Me, dSize)
+        Me.lblProgress.Text = Licensing.ModuleLoader.DecryptString(11604) & CStr(iMarkCnt) & Licensing.ModuleLoader.DecryptString(11650) & ConvertFileSizeAuto(dSize)
         ResultList.Refresh()
-        Call Test1st_Encounter(Me)
+        Call FlushMemory()
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -25,4 +25,15 @@ Public Class ErrorLog
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' Adds one row: the error number, the file or task, the description and the hidden details.
+    ''' </summary>
+    Public Sub WriteLog(ByVal ErrNumber As String, ByVal Description As String, ByVal Details As String, ByVal FileName As String)
+        err_lst.Rows.Add(ErrNumber, FileName, Description, Details)
+    End Sub
+
+    Private Sub KryptonButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        cErrLog.Visible = Not cErrLog.Visible
+    End Sub
 End Class

@@ -92,7 +92,7 @@ Public Class FileCopyFrm
 
     Private Sub btn_Start_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Start.Click
         ' -1 is the Visual Basic value of True, as stored in the Mark column.
-        MarkedItems = My.Forms.DupesFrm.DupesDb.Select("Mark=-1")
+        MarkedItems = My.Forms.DupesFrm.DupesDb.Select("Marked <> 0")
         If MarkedItems.Length > 0 Then
             If txt_path.Text.Trim().Length = 0 Then
                 General_Functions.NewMsgBox("Please enter a destination", 0)
@@ -161,9 +161,9 @@ Public Class FileCopyFrm
         For Each row As DataRow In MarkedItems
             If DoCancel Then Exit For
             Cnt += 1
-            Path = CStr(row("Path"))
+            Path = CStr(row("FullName"))
             ' Originals are never copied or moved, but they have already been counted in Cnt.
-            If row("Original") = 1 Then Continue For
+            If row("IsGroup") = 1 Then Continue For
 
             ' With TrialRestricted set, the limits apply unless the status is EvaluationMode.
             ' Otherwise they apply unless the status is Licensed.
@@ -176,9 +176,9 @@ Public Class FileCopyFrm
                     End If
                     ' 2097152 bytes is 2 * 1024 * 1024, or 2 MB. Skipped files are counted in
                     ' DelCnt for the closing message.
-                    If row("Size") > 2097152 Then
+                    If row("InternalSize") > 2097152 Then
                         If LogOpen Then
-                            PrintLine(FileNum, Trim(row("Path") & " skipped, file size exceeds the trial limit" & "."))
+                            PrintLine(FileNum, Trim(row("FullName") & " skipped, file size exceeds the trial limit" & "."))
                         End If
                         DelCnt += 1
                         Continue For
@@ -190,9 +190,9 @@ Public Class FileCopyFrm
                         MaxDelReached = True
                         Exit For
                     End If
-                    If row("Size") > 2097152 Then
+                    If row("InternalSize") > 2097152 Then
                         If LogOpen Then
-                            PrintLine(FileNum, Trim(row("Path") & " skipped, file size exceeds the trial limit" & "."))
+                            PrintLine(FileNum, Trim(row("FullName") & " skipped, file size exceeds the trial limit" & "."))
                         End If
                         DelCnt += 1
                         Continue For
@@ -200,13 +200,13 @@ Public Class FileCopyFrm
                 End If
             End If
 
-            fpath = CStr(row("Path"))
+            fpath = CStr(row("FullName"))
             If chk_CopyStructure.Checked Then
-                MovePath = CreateFolderStructure(row("Path"), txt_path.Text.ToString)
-                SavePath = MovePath & "\" & row("Name") & row("Extension")
+                MovePath = CreateFolderStructure(row("FullName"), txt_path.Text.ToString)
+                SavePath = MovePath & "\" & row("Name") & row("Ext")
             Else
                 MovePath = txt_path.Text
-                SavePath = txt_path.Text & "\" & row("Name") & row("Extension")
+                SavePath = txt_path.Text & "\" & row("Name") & row("Ext")
             End If
 
             ' Appends a counter until the name is free: a.txt, then a(1).txt, then a(2).txt. As a
@@ -217,7 +217,7 @@ Public Class FileCopyFrm
                     PrintLine(FileNum, SavePath & " already exists, file renamed")
                 End If
                 FileCnt += 1
-                SavePath = MovePath & "\" & row("Name") & "(" & FileCnt & ")" & row("Extension")
+                SavePath = MovePath & "\" & row("Name") & "(" & FileCnt & ")" & row("Ext")
             Loop
 
             If Me.Tag = "Copy" Then
@@ -232,7 +232,7 @@ Public Class FileCopyFrm
                 If LogOpen Then
                     PrintLine(FileNum, fpath & " > " & SavePath & " done")
                 End If
-                row("Processed") = "1"
+                row("Deleted") = "1"
             Else
                 If LogOpen Then
                     PrintLine(FileNum, fpath & " > " & SavePath & " failed")
@@ -292,6 +292,17 @@ Public Class FileCopyFrm
         Dim MDelEntry As New DeadEntriesFrm
         MDelEntry.ShowDialog()
     End Sub
+
+    ''' <summary>
+    ''' Makes the source file's folder again under the destination, without the drive, and returns
+    ''' it. For example "C:\a\b\f.txt" into "D:\x" gives "D:\x\a\b".
+    ''' </summary>
+    Private Function CreateFolderStructure(ByVal FilePath As String, ByVal Destination As String) As String
+        Dim Folder As String = Mid(FilePath, 1, InStrRev(FilePath, "\") - 1).Replace(":", "").TrimStart("\"c, "/"c)
+        Folder = Destination & "\" & Folder
+        Directory.CreateDirectory(Folder)
+        Return Folder
+    End Function
 
     Private Sub btn_Cancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Cancel.Click
         ' The worker stops before the next row.

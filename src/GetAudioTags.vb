@@ -60,8 +60,8 @@ Partial Public Class GetAudioTags
         ' The slice starts at the last backslash, so Name keeps that backslash and is lowercased.
         Name = LCase(Mid(FileName, InStrRev(FileName, "\")))
 
-        Select Case LCase(Name)
-            Case "*.mp3"
+        Select Case True
+            Case Name Like "*.mp3"
                 id3.Read(FileName)
 
                 Title = New String(CType(id3.Title, Char()))
@@ -87,7 +87,7 @@ Partial Public Class GetAudioTags
                 End If
 
                 Exit Select
-            Case "*.wma"
+            Case Name Like "*.wma"
                 Dim wmatag As New WmaTag(FileName)
 
                 Title = wmatag.Title.ToString

@@ -57,6 +57,26 @@ Public Class RenameFrm
         SaveSetting("RalreLor", "RenPre", "PFix", CStr(Me.txt_PreFix.Text))
         SaveSetting("RalreLor", "RenPost", "PFix", CStr(Me.txt_PostFix.Text))
     End Sub
+    ''' <summary>
+    ''' Renames every marked file with the prefix or the postfix, as lbl_Sample shows, and keeps
+    ''' its row in step.
+    ''' </summary>
+    Private Sub btn_Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim NewName As String
+        SaveSettingToReg()
+        For Each row As DataRow In DupesFrm.DupesDb.Select("Marked <> 0")
+            If opt_1.Checked Then
+                NewName = Me.txt_PreFix.Text & row("Name")
+            Else
+                NewName = row("Name") & Me.txt_PostFix.Text
+            End If
+            IO.File.Move(CStr(row("FullName")), row("Folder") & "\" & NewName & row("Ext"))
+            row("Name") = NewName
+            row("FullName") = row("Folder") & "\" & NewName & row("Ext")
+        Next
+        Me.Close()
+    End Sub
+
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
         ' Choices are persisted even when the dialog is cancelled.
         SaveSettingToReg()

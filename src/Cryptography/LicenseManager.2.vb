@@ -63,7 +63,7 @@ Partial Friend Class LicenseManager
         For index As Integer = 0 To 15
             HardwareFingerprint &= bytes(index).ToString(Licensing.ModuleLoader.DecryptString(57310))
         Next
-        HardwareFingerprint = DirectCast(ConcatenateThree(Licensing.ModuleLoader.DecryptString(57318), HardwareFingerprint, Licensing.ModuleLoader.DecryptString(57324)), String)
+        HardwareFingerprint = DirectCast(ConcatThree(Licensing.ModuleLoader.DecryptString(57318), HardwareFingerprint, Licensing.ModuleLoader.DecryptString(57324)), String)
         ' Same positions and order as in BuildMachineKey; each position counts against the string
         ' after the previous inserts.
         HardwareFingerprint = DirectCast(InsertText(HardwareFingerprint, 9, Licensing.ModuleLoader.DecryptString(57330)), String)
@@ -195,7 +195,7 @@ Partial Friend Class LicenseManager
     End Function
 
     Friend Shared Function DynamicCompute(ByVal left As Object, ByVal right As Object) As Object
-        Return DynamicComputeCore(left, right)
+        Return ComputeHash2(left, right)
     End Function
 
     Friend Shared Function GetBinaryReaderStream(ByVal o As Object) As Object
@@ -220,7 +220,7 @@ Partial Friend Class LicenseManager
     End Function
 
     Friend Shared Function CheckEnvironment() As Boolean
-        Return CheckEnvironmentCore()
+        Return IsLegacyWindows()
     End Function
 
     Friend Shared Function DynamicInvoke(ByVal left As Object, ByVal right As Object, ByVal textCompare As Boolean) As Object
@@ -297,7 +297,7 @@ Partial Friend Class LicenseManager
     End Sub
 
     Friend Shared Function DynamicChecksum(ByVal first As Object, ByVal second As Object, ByVal third As Object) As UInteger
-        Return DynamicChecksumCore(first, second, third)
+        Return ComputeChecksum(first, second, third)
     End Function
 
     Friend Shared Function DynamicIterate(ByVal target As Object) As Object
@@ -327,11 +327,11 @@ Partial Friend Class LicenseManager
     End Function
 
     Friend Shared Function GatherHardwareInfo(ByVal first As Boolean, ByVal second As Boolean, ByVal third As Boolean, ByVal fourth As Boolean, ByVal fifth As Boolean, ByVal sixth As Boolean) As Object
-        Return GatherHardwareInfoCore(first, second, third, fourth, fifth, sixth)
+        Return ComputeMd5Fingerprint(first, second, third, fourth, fifth, sixth)
     End Function
 
     Friend Shared Sub DynamicDispose(ByVal target As Object)
-        DynamicDisposeCore(target)
+        DisposeObjectCore(target)
     End Sub
 
     Friend Shared Function DynamicGetEnumerator(ByVal target As Object) As Object
@@ -348,7 +348,7 @@ Partial Friend Class LicenseManager
     End Function
 
     Friend Shared Sub DynamicClose(ByVal target As Object)
-        DynamicCloseCore(target)
+        CloseStream(target)
     End Sub
 
     Friend Shared Function DynamicCompare(ByVal first As Object, ByVal second As Object) As Boolean
@@ -386,11 +386,11 @@ Partial Friend Class LicenseManager
     End Sub
 
     Friend Shared Sub ApplyLicenseStatus(ByVal target As Object, ByVal status As IntelliLock.Licensing.LicenseStatus)
-        ApplyLicenseStatusCore(target, status)
+        SetLicenseStatusCore(target, status)
     End Sub
 
     Friend Shared Sub ReportLicenseStatus(ByVal target As Object, ByVal status As IntelliLock.Licensing.LicenseStatus)
-        ReportLicenseStatusCore(target, status)
+        SetLicenseStatusCore(target, status)
     End Sub
 
     Friend Shared Sub DynamicAssign(ByVal first As Object, ByVal second As Object, ByVal third As Object)
