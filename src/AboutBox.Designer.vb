@@ -153,7 +153,7 @@ Partial Class AboutBox
         Me.TableLayoutPanel1.Controls.Add(Me.KryptonLabel2, 1, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.KryptonLabel3, 1, 4)
         Me.TableLayoutPanel1.Controls.Add(Me.PictureBox1, 0, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.KryptonPanel1, 1, 7)
+        Me.TableLayoutPanel1.Controls.Add(Me.KryptonPanel1, 0, 7)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
         Me.TableLayoutPanel1.Margin = New System.Windows.Forms.Padding(0)

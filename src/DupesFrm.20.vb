@@ -210,6 +210,29 @@ Partial Public Class DupesFrm
 
 #End Region
 
+#Region "Preview size"
+
+    Private Sub btn_ZoomIn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ZoomIn.Click
+        ZoomPreview(25)
+    End Sub
+
+    Private Sub btn_ZoomOut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ZoomOut.Click
+        ZoomPreview(-25)
+    End Sub
+
+    ''' <summary>
+    ''' Grows or shrinks the preview pictures and players; they stay 50 pixels or more.
+    ''' </summary>
+    Private Sub ZoomPreview(ByVal Change As Integer)
+        pWidht = CStr(Math.Max(50, CInt(pWidht) + Change))
+        pHieght = CStr(Math.Max(50, CInt(pHieght) + Change))
+        For Each c As Control In Flow_Preview.Controls
+            c.Size = New Size(CInt(pWidht), CInt(pHieght))
+        Next
+    End Sub
+
+#End Region
+
 #Region "Settings and session"
 
     Private Sub SaveSettings()

@@ -266,7 +266,7 @@ Partial Class ExportFrm
         '
         'KryptonPanel2
         '
-        Me.TableLayoutPanel1.SetColumnSpan(Me.KryptonPanel2, 2)
+        Me.TableLayoutPanel1.SetColumnSpan(Me.KryptonPanel2, 1)
         Me.KryptonPanel2.Controls.Add(Me.btn_export)
         Me.KryptonPanel2.Controls.Add(Me.btn_cancel)
         Me.KryptonPanel2.Dock = System.Windows.Forms.DockStyle.Fill
