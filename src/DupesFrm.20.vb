@@ -71,6 +71,7 @@ Partial Public Class DupesFrm
                 r("Artist") = Tags.Artist
                 r("Album") = Tags.Album
                 r("Genre") = Tags.Genre
+                r("FullDetails") = Tags.Title
             Catch ex As Exception
             End Try
         Next
@@ -252,8 +253,8 @@ Partial Public Class DupesFrm
             .HiddenFiles = chk_HiddenFiles.Checked
             .FileMask = cmb_Mask.Text
             .DateOption = cmb_DateOptions.Text
-            .DateFrom = cmb_DateFrom.Value
-            .DateTo = cmb_DateTo.Value
+            .DateFrom = cmb_DateFrom.Value.Date
+            .DateTo = cmb_DateTo.Value.Date
             .DateToEnabled = cmb_DateTo.Checked
             .FileSize1 = txt_FileSize1.Text
             .FileSize2 = txt_FileSize2.Text

@@ -105,7 +105,7 @@ Partial Class DupesFrm
     ''' This list is Nothing until it is created. An ArrayList is untyped, so items need a cast when
     ''' read.
     ''' </summary>
-    Private vErrorList As System.Collections.ArrayList
+    Private vErrorList As New System.Collections.ArrayList
 
 #Region " Windows Form Designer generated code "
 

@@ -98,15 +98,24 @@ Namespace ComponentFactory.Krypton.Toolkit
     End Class
     Public Class KryptonCheckBox
         Inherits CheckBox
+        Public Sub New()
+            AutoSize = True
+        End Sub
         Public ReadOnly Property Values As New StateValues(Me)
         Public Property LabelStyle As LabelStyle
     End Class
     Public Class KryptonRadioButton
         Inherits RadioButton
+        Public Sub New()
+            AutoSize = True
+        End Sub
         Public ReadOnly Property Values As New StateValues(Me)
     End Class
     Public Class KryptonLabel
         Inherits Label
+        Public Sub New()
+            AutoSize = True
+        End Sub
         Public ReadOnly Property Values As New StateValues(Me)
         Public Property LabelStyle As LabelStyle
     End Class

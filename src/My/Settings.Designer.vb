@@ -113,7 +113,7 @@ Namespace My
             End Set
         End Property
 
-        <UserScopedSetting(), DefaultSettingValue("")>  _
+        <UserScopedSetting(), DefaultSettingValue("Any Date")>  _
         Public Property DateOption() As String
             Get
                 Return CType(Me("DateOption"), String)
