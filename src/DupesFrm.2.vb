@@ -72,7 +72,8 @@ Partial Public Class DupesFrm
     End Sub
 
     Private Sub m_cancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If NewMsgBox("Stop Scan?", MsgBoxStyle.OkOnly) Then DoCancel = True
+        NewMsgBox("Stop Scan?", MsgBoxStyle.OkOnly)
+        DoCancel = True
     End Sub
 
 

@@ -79,9 +79,9 @@ Public Class ExportFrm
                 pbar.Value = count
 
                 If opt_markedFiles.Checked Then
-                    ' In XML the Marked test reads the "del" column of DupesDb. HTML and CSV read
+                    ' In XML the Marked test reads the Marked column of DupesDb. HTML and CSV read
                     ' the "del" cell of ResultList instead.
-                    If Not My.Forms.DupesFrm.DupesDb.Rows(count)("del") = True Then Continue For
+                    If Not CBool(My.Forms.DupesFrm.DupesDb.Rows(count)("Marked")) = True Then Continue For
                 ElseIf opt_selFiles.Checked Then
                     ' Only the selection state of the "del" cell counts, not the rest of the row.
                     If Not My.Forms.DupesFrm.ResultList("del", count).Selected Then Continue For
@@ -166,7 +166,7 @@ Public Class ExportFrm
                 pbar.Value = X
 
                 If opt_markedFiles.Checked Then
-                    If Not My.Forms.DupesFrm.ResultList("del", X).Value Then Continue For
+                    If Not CBool(My.Forms.DupesFrm.ResultList("del", X).Value) Then Continue For
                 ElseIf opt_selFiles.Checked Then
                     If Not My.Forms.DupesFrm.ResultList("del", X).Selected Then Continue For
                 End If
@@ -241,7 +241,7 @@ Public Class ExportFrm
                 pbar.Value = X
 
                 If opt_markedFiles.Checked Then
-                    If Not My.Forms.DupesFrm.ResultList("del", X).Value Then Continue For
+                    If Not CBool(My.Forms.DupesFrm.ResultList("del", X).Value) Then Continue For
                 ElseIf opt_selFiles.Checked Then
                     If Not My.Forms.DupesFrm.ResultList("del", X).Selected Then Continue For
                 End If
