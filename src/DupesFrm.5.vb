@@ -5,10 +5,8 @@ Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     Private Sub m_grp_color1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ColorDialog1.ShowDialog()
-        If (ColorDialog1.Color <> Nothing) Then
+        If ColorDialog1.ShowDialog() = DialogResult.OK AndAlso (ColorDialog1.Color <> Nothing) Then
             m_grp_color1.Image = CreateBoxImg(ColorDialog1.Color, 0)
-            m_grp_color2.Image = CreateBoxImg(ColorDialog1.Color, 0)
 
             m_grp_color1.BackColor = ColorDialog1.Color
         Else
@@ -18,10 +16,8 @@ Partial Public Class DupesFrm
 
     Private Sub m_grp_color2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ColorDialog1.ShowDialog()
-        If (ColorDialog1.Color <> Nothing) Then
+        If ColorDialog1.ShowDialog() = DialogResult.OK AndAlso (ColorDialog1.Color <> Nothing) Then
             m_grp_color2.Image = CreateBoxImg(ColorDialog1.Color, 0)
-            m_grp_color1.Image = CreateBoxImg(ColorDialog1.Color, 0)
 
             m_grp_color2.BackColor = ColorDialog1.Color
         Else

@@ -504,24 +504,30 @@ Partial Class DupesFrm
         Me.opt_ByteByByte.Text = "Byte by Byte"
         Me.chk_bFileName.Text = "File Name (%)"
         AddHandler Me.chk_bFileName.CheckedChanged, AddressOf Me.chk_bFileName_CheckedChanged
+        Me.txt_bFileName.Enabled = False
         Me.chk_bFileExt.Text = "File Extension"
         Me.chk_bDateTime.Text = "Date and Time"
         Me.opt_CRC32.Text = "CRC32 Checksum"
         Me.chk_cFileName.Text = "File Name (%)"
         AddHandler Me.chk_cFileName.CheckedChanged, AddressOf Me.chk_cFileName_CheckedChanged
+        Me.txt_cFileName.Enabled = False
         Me.chk_cFileExt.Text = "File Extension"
         Me.chk_cDateTime.Text = "Date and Time"
         Me.chk_cZipArchives.Text = "Zip Archives"
         Me.opt_MusicDuplicates.Text = "Music Tags"
         Me.chk_mTitle.Text = "Title (%)"
         AddHandler Me.chk_mTitle.CheckedChanged, AddressOf Me.chk_mTitle_CheckedChanged
+        Me.txt_mTitle.Enabled = False
         Me.chk_mArtist.Text = "Artist (%)"
         AddHandler Me.chk_mArtist.CheckedChanged, AddressOf Me.chk_mArtist_CheckedChanged
+        Me.txt_mArtist.Enabled = False
         Me.chk_mAlbum.Text = "Album (%)"
         AddHandler Me.chk_mAlbum.CheckedChanged, AddressOf Me.chk_mAlbum_CheckedChanged
+        Me.txt_mAlbum.Enabled = False
         Me.opt_SameFileName.Text = "Similar File Names"
         Me.chk_sFileName.Text = "File Name (%)"
         AddHandler Me.chk_sFileName.CheckedChanged, AddressOf Me.chk_sFileName_CheckedChanged
+        Me.txt_sFileName.Enabled = False
         Me.chk_sFileExt.Text = "File Extension"
         Me.chk_sFileSize.Text = "File Size"
         Me.chk_sDateTime.Text = "Date and Time"
@@ -577,8 +583,8 @@ Partial Class DupesFrm
         Me.lbl_Date.Text = "Date:"
         Me.cmb_DateOptions.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmb_DateOptions.Items.AddRange(New Object() {"Any Date", "Modified Between", "Created Between"})
-        Me.cmb_DateOptions.SelectedIndex = 0
         AddHandler Me.cmb_DateOptions.SelectedIndexChanged, AddressOf Me.cmb_Date_SelectedIndexChanged
+        Me.cmb_DateOptions.SelectedIndex = 0
         Me.lbl_From.Text = "From:"
         Me.cmb_DateFrom.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.lbl_To.Text = "To:"
