@@ -54,7 +54,7 @@ Public Class DeadEntriesFrm
         End Try
         Try
             For i As Integer = 0 To DupesFrm.DupesDb.Rows.Count - 1
-                ' DBID becomes the row's position, 0 upward.
+                ' Dt becomes the row's position, 0 upward.
                 DupesFrm.DupesDb.Rows(i)("Dt") = i
             Next
         Catch ex As Exception

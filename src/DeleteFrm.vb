@@ -62,9 +62,6 @@ Public Class DeleteFrm
         End If
         pbar.Maximum = MarkedItems.Length
 
-        ' The list is unbound before the worker starts changing dDeleted on rows of the same
-        ' table.
-        DupesFrm.ResultList.DataSource = ""
         btn_Start.Enabled = False
         LockCtl(True)
         Timer1.Enabled = True
@@ -82,6 +79,9 @@ Public Class DeleteFrm
             End If
         End If
 
+        ' The list is unbound before the worker starts changing Deleted on rows of the same
+        ' table.
+        DupesFrm.ResultList.DataSource = Nothing
         BackgroundWorker1.RunWorkerAsync()
 
     End Sub
@@ -101,10 +101,10 @@ Public Class DeleteFrm
 
         '-- Create Log file
         If chk_SaveLog.Checked Then
-            ' CStr(Now) contains ':' characters, which are not allowed in file names, so each one
-            ' becomes '-'. The leading backslash joins the name to the chosen folder.
+            ' CStr(Now) contains ':' and '/' characters, which are not allowed in file names, so
+            ' each one becomes '-'. The leading backslash joins the name to the chosen folder.
             logfile = "\DeleteLog" & CStr(Now) & ".txt"
-            logfile = txt_Log.Text & logfile.Replace(":", "-")
+            logfile = txt_Log.Text & logfile.Replace(":", "-").Replace("/", "-")
             Try
                 FLen = CShort(FreeFile())
                 FileOpen(FLen, logfile, OpenMode.Output)

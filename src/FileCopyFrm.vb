@@ -91,12 +91,18 @@ Public Class FileCopyFrm
     End Sub
 
     Private Sub btn_Start_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Start.Click
-        ' -1 is the Visual Basic value of True, as stored in the Mark column.
         MarkedItems = My.Forms.DupesFrm.DupesDb.Select("Marked <> 0")
         If MarkedItems.Length > 0 Then
             If txt_path.Text.Trim().Length = 0 Then
                 General_Functions.NewMsgBox("Please enter a destination", 0)
                 Exit Sub
+            End If
+            If chk_SaveLog.Checked Then
+                If txt_log.Text.Trim().Length = 0 Then
+                    MsgBox("Please enter log name", MsgBoxStyle.OkOnly)
+                    ButtonSpecAny2.PerformClick()
+                    Exit Sub
+                End If
             End If
 
             ' Uses the same row count as Cnt, originals included.
@@ -107,13 +113,6 @@ Public Class FileCopyFrm
             Timer1.Enabled = True
             SaveSetting()
 
-            If chk_SaveLog.Checked Then
-                If txt_log.Text.Trim().Length = 0 Then
-                    MsgBox("Please enter log name", MsgBoxStyle.OkOnly)
-                    ButtonSpecAny2.PerformClick()
-                    Exit Sub
-                End If
-            End If
             If txt_path.Text.Trim().Length = 0 Then
                 General_Functions.NewMsgBox("Please enter a destination", 0)
                 Exit Sub
@@ -135,10 +134,10 @@ Public Class FileCopyFrm
         LogPath = String.Empty
         LogOpen = False
         If chk_SaveLog.Checked Then
-            ' Colons are not allowed in Windows file names, so a time such as 14:03:07 becomes
-            ' 14-03-07.
+            ' Colons and slashes are not allowed in Windows file names, so a time such as 14:03:07
+            ' becomes 14-03-07 and a date such as 12/31/2009 becomes 12-31-2009.
             LogPath = "\Copy Log " & CStr(Now) & ".txt"
-            LogPath = txt_log.Text & LogPath.Replace(":", "-")
+            LogPath = txt_log.Text & LogPath.Replace(":", "-").Replace("/", "-")
             Try
                 FileNum = CShort(FreeFile())
                 FileOpen(FileNum, LogPath, OpenMode.Output)

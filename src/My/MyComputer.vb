@@ -1,6 +1,6 @@
 ' Stand-in for the file members of My.Computer.FileSystem that the program calls: under Mono,
-' CopyFile with UI options copies a folder instead of the file. Each member hands on to the
-' runtime where it works there.
+' its CopyFile with UI options does not copy the file, while FileIO.FileSystem does. Each
+' member hands on to FileIO.FileSystem with the same options.
 Namespace My
     Partial Friend Class MyComputer
         Public Shadows ReadOnly Property FileSystem As FileSystemStandIn
@@ -12,7 +12,7 @@ Namespace My
 
     Friend Class FileSystemStandIn
         Public Sub CopyFile(ByVal source As String, ByVal destination As String, ByVal showUI As FileIO.UIOption, ByVal onUserCancel As FileIO.UICancelOption)
-            IO.File.Copy(source, destination)
+            FileIO.FileSystem.CopyFile(source, destination, showUI, onUserCancel)
         End Sub
 
         Public Sub MoveFile(ByVal source As String, ByVal destination As String, ByVal showUI As FileIO.UIOption, ByVal onUserCancel As FileIO.UICancelOption)
