@@ -13,8 +13,8 @@ Partial Public Class DupesFrm
 #Region "Mark All Newer Files"
 
     ''' <summary>
-    ''' Marks every row of each group except the one with the earliest DateModified. A group is a
-    ''' run of rows with the same Tag, so DupesDb must be ordered by Tag. A group split into two
+    ''' Marks every row of each group except the one with the earliest Modified. A group is a
+    ''' run of rows with the same Grp, so DupesDb must be ordered by Grp. A group split into two
     ''' runs keeps one file per run. Example: groups of 3 and 2 rows mark 5 files, unmark 2 and show
     ''' 3 marked.
     ''' </summary>
@@ -38,7 +38,7 @@ Partial Public Class DupesFrm
         If DupesDb.Rows.Count = 0 Then Exit Sub
 
         intRowNo = 0
-        ' Starting at zero means a first row with a nonzero Tag opens a group on an empty table,
+        ' Starting at zero means a first row with a nonzero Grp opens a group on an empty table,
         ' which the count check below skips.
         intGroupNo = 0
         intMarkedCounter = 0
@@ -107,7 +107,7 @@ Partial Public Class DupesFrm
         'unmark the oldest file of the last group
         If dtbSameFilenameRows.Rows.Count > 0 Then
 
-            ' A group is only closed when a different Tag appears, so the last group has to be
+            ' A group is only closed when a different Grp appears, so the last group has to be
             ' closed here after the loop.
             dtrSameFilenameRowsSorted = dtbSameFilenameRows.Select("", "DateModified asc")
             intGroupRowNo = CInt(dtrSameFilenameRowsSorted(0)("RowNo"))
@@ -219,7 +219,7 @@ Partial Public Class DupesFrm
         'unmark the largest file of the last group
         If dtbSameFilenameRows.Rows.Count > 0 Then
 
-            ' Closes the last group, which no later Tag change can reach.
+            ' Closes the last group, which no later Grp change can reach.
             dtrSameFilenameRowsSorted = dtbSameFilenameRows.Select("", "filesize desc")
             intGroupRowNo = CInt(dtrSameFilenameRowsSorted(0)("RowNo"))
 
@@ -328,7 +328,7 @@ Partial Public Class DupesFrm
         'unmark the smallest file of the last group
         If dtbSameFilenameRows.Rows.Count > 0 Then
 
-            ' Closes the last group, which no later Tag change can reach.
+            ' Closes the last group, which no later Grp change can reach.
             dtrSameFilenameRowsSorted = dtbSameFilenameRows.Select("", "filesize asc")
             intGroupRowNo = CInt(dtrSameFilenameRowsSorted(0)("RowNo"))
 

@@ -378,6 +378,7 @@ Partial Class DupesFrm
         Me.ctx_Action.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btn_QuickMark, Me.btn_cAdvMark, Me.csep1, Me.btn_Rename, Me.m_Copy, Me.btn_Move, Me.btn_Delete, Me.csep2, Me.btn_cHardLink, Me.FileMenuSeparator, Me.btn_OpenFile, Me.btn_OpenFolder, Me.csep4, Me.btn_FileProperties})
         Me.btn_QuickMark.Text = "Quick Mark"
         Me.btn_cAdvMark.Text = "Advanced Marking"
+        AddHandler Me.btn_cAdvMark.Click, AddressOf Me.mnu_AdvMarking_Click
         Me.btn_Rename.Text = "Rename"
         AddHandler Me.btn_Rename.Click, AddressOf Me.btn_fileRename_Click
         Me.m_Copy.Text = "Copy"
@@ -638,7 +639,7 @@ Partial Class DupesFrm
         Me.ResultList.AutoGenerateColumns = False
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewCheckBoxColumn With {.Name = "Check", .DataPropertyName = "Marked", .HeaderText = "", .Width = 30, .TrueValue = 1, .FalseValue = 0})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "LinkIndex", .DataPropertyName = "Dt", .Visible = False})
-        Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColGrouping_strFile", .DataPropertyName = "Name", .HeaderText = "File Name"})
+        Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColGrouping_strFile", .DataPropertyName = "Name", .HeaderText = "File Name", .SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "FullName", .DataPropertyName = "FullName", .HeaderText = "File Path"})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColFullPath", .DataPropertyName = "Folder", .HeaderText = "Folder"})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Size", .DataPropertyName = "Size", .HeaderText = "Size"})

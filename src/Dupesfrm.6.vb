@@ -76,7 +76,7 @@ Partial Public Class DupesFrm
         ' With no rows, both totals stay zero and the status line is still refreshed.
         If DupesDb.Rows.Count > 0 Then
             For ix = 0 To DupesDb.Rows.Count - 1
-                If DupesDb.Rows(ix).Item("Marked") = True Then
+                If CBool(DupesDb.Rows(ix).Item("Marked")) Then
                     mCnt += 1
                     ' Filesize is converted to Long, so a row with no size in that column makes
                     ' the conversion fail.
@@ -108,7 +108,7 @@ Partial Public Class DupesFrm
         With DupesDb
             If DupesDb.Rows.Count > 0 Then
                 For curRow = 0 To DupesDb.Rows.Count - 1
-                    ' CBool fails on an empty value, so every row needs a Boolean in Selected
+                    ' CBool fails on an empty value, so every row needs a value in Marked
                     ' before it can be inverted.
                     DupesDb.Rows(curRow).Item("Marked") = Not CBool(DupesDb.Rows(curRow).Item("Marked"))
                 Next
@@ -173,7 +173,7 @@ Partial Public Class DupesFrm
         Dim ddt As DataTable
         Dim rows() As DataRow
 
-        ' Rows are taken to be ordered so that each Samplegroup forms one unbroken run; a group
+        ' Rows are taken to be ordered so that each Grp forms one unbroken run; a group
         ' split across the table is treated as two groups.
         If DupesDb.Rows.Count = 0 Then Exit Sub
 
@@ -191,7 +191,7 @@ Partial Public Class DupesFrm
         ' ends. Example: sizes 10, 20 and 30 give a count of 3 and 60 bytes; unmarking the 20
         ' leaves 2 and 40. A group of one ends with a count of zero.
         For ix = 0 To ResultList.Rows.Count - 1
-            ' A group is only known to be complete when the next row has a different Samplegroup,
+            ' A group is only known to be complete when the next row has a different Grp,
             ' so each group is settled one row late.
             If iGroup <> CInt(DupesDb.Rows(ix).Item("Grp")) Then 'new group!
                 If ddt.Rows.Count > 0 Then
