@@ -60,10 +60,11 @@ Public Class SessionTests
         Try
             Dim folders As ListBox.ObjectCollection = Member(f, "lst_Folders").Items
             folders.Add("C:\kept")
+            Dim before = folders.Cast(Of String).ToArray
             Dim ex = Assert.Throws(Of TargetInvocationException)(Sub() Click(f, "m_OpenSession_Click"))
             Assert.IsType(Of ArgumentException)(ex.InnerException)
             Assert.Contains("set_Filter", ex.InnerException.StackTrace)
-            Assert.Equal({"C:\kept"}, folders.Cast(Of String).ToArray)
+            Assert.Equal(before, folders.Cast(Of String).ToArray)
         Finally
             CloseMain()
         End Try
