@@ -7,11 +7,7 @@ Public Class FileOpsTests
         f.opt_ByteByByte.Checked = True
         f.chk_bFileName.Checked = False : f.chk_bFileExt.Checked = False : f.chk_bDateTime.Checked = False
         f.chk_SubFolders.Checked = False : f.txt_FileSize1.Text = "" : f.txt_FileSize2.Text = ""
-        CallMember(f, "ResetCounters")
-        CallMember(f, "ScanPath", folder, "*.*")
-        f.BackgroundWorker2.RunWorkerAsync(CType(Member(f, "FilesDb"), DataTable).Select("", "FullName"))
-        WaitFor(Function() Not f.BackgroundWorker2.IsBusy AndAlso Not f.BackgroundWorker3.IsBusy AndAlso f.ResultList.DataSource IsNot Nothing)
-        Return f.DupesDb
+        Return RunScan(f, folder, "FullName")
     End Function
 
     ''' <summary>Clicks the check column of the given grid rows.</summary>

@@ -141,10 +141,7 @@ Public Class MarkingTests
             f.m_grp_color2.BackColor = Drawing.Color.Blue
             f.opt_ByteByByte.Checked = True
             ' A scan as ScanTests drives it (the program's sort expression is hidden).
-            CallMember(f, "ResetCounters")
-            CallMember(f, "ScanPath", d, "*.*")
-            f.BackgroundWorker2.RunWorkerAsync(CType(Member(f, "FilesDb"), DataTable).Select("", "InternalSize"))
-            WaitFor(Function() Not f.BackgroundWorker2.IsBusy AndAlso f.ResultList.DataSource IsNot Nothing AndAlso Not f.BackgroundWorker3.IsBusy)
+            RunScan(f, d, "InternalSize")
             Dim rows = f.ResultList.Rows.Cast(Of DataGridViewRow)
             Assert.All(rows, Sub(r) Assert.Equal(60, r.Height))
             Dim colours = Function() String.Join(",", rows.Select(Function(r) r.Cells(2).Value & r.DefaultCellStyle.BackColor.Name))

@@ -3,20 +3,10 @@ Imports ComponentFactory.Krypton.Toolkit
 Imports ICSharpCode.SharpZipLib.Zip
 
 Public Class ScanTests
-    ''' <summary>
-    ''' Scans a folder with the project's ScanPath, sorts the rows as the test chooses (the
-    ''' program's own sort expression is hidden) and hands them on as BackgroundWorker2 does.
-    ''' The filters are left open; the tags are read as BackgroundWorker1_RunWorkerCompleted does.
-    ''' </summary>
+    ''' <summary>RunScan with the filters left open.</summary>
     Private Function Scan(ByVal f As DupesFrm, ByVal folder As String, ByVal sort As String, Optional ByVal mask As String = "*.*") As DataTable
         NoFilters(f)
-        CallMember(f, "ResetCounters")
-        CallMember(f, "ScanPath", folder, mask)
-        If f.opt_MusicDuplicates.Checked Then CallMember(f, "UpdateMp3WmaTags")
-        Dim rows As DataRow() = CType(Member(f, "FilesDb"), DataTable).Select("", sort)
-        f.BackgroundWorker2.RunWorkerAsync(rows)
-        WaitFor(Function() Not f.BackgroundWorker2.IsBusy AndAlso f.ResultList.DataSource IsNot Nothing)
-        Return f.DupesDb
+        Return RunScan(f, folder, sort, mask)
     End Function
 
     Private Sub NoFilters(ByVal f As DupesFrm)

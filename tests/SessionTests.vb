@@ -5,10 +5,7 @@ Public Class SessionTests
     ''' <summary>Byte-by-byte scan of a folder, rows sorted by size, handed on as BackgroundWorker2 does.</summary>
     Private Sub Scan(ByVal f As DupesFrm, ByVal folder As String)
         f.opt_ByteByByte.Checked = True
-        CallMember(f, "ResetCounters")
-        CallMember(f, "ScanPath", folder, "*.*")
-        f.BackgroundWorker2.RunWorkerAsync(CType(Member(f, "FilesDb"), DataTable).Select("", "InternalSize"))
-        WaitFor(Function() Not f.BackgroundWorker2.IsBusy AndAlso f.ResultList.DataSource IsNot Nothing)
+        RunScan(f, folder, "InternalSize")
     End Sub
 
     ''' <summary>Two groups: c, d (group 1) and a, b (group 2).</summary>

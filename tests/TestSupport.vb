@@ -24,6 +24,20 @@ Module TestSupport
         Duplicate_Finder_2009.My.MyProject.Forms.DupesFrm = Nothing
     End Sub
 
+    ''' <summary>
+    ''' Scans a folder with the project's ScanPath, sorts the rows as the test chooses (the
+    ''' program's own sort expression is hidden) and hands them on as BackgroundWorker2 does; the
+    ''' tags are read as BackgroundWorker1_RunWorkerCompleted does.
+    ''' </summary>
+    Function RunScan(ByVal f As DupesFrm, ByVal folder As String, ByVal sort As String, Optional ByVal mask As String = "*.*") As DataTable
+        CallMember(f, "ResetCounters")
+        CallMember(f, "ScanPath", folder, mask)
+        If f.opt_MusicDuplicates.Checked Then CallMember(f, "UpdateMp3WmaTags")
+        f.BackgroundWorker2.RunWorkerAsync(CType(Member(f, "FilesDb"), DataTable).Select("", sort))
+        WaitFor(Function() Not f.BackgroundWorker2.IsBusy AndAlso Not f.BackgroundWorker3.IsBusy AndAlso f.ResultList.DataSource IsNot Nothing)
+        Return f.DupesDb
+    End Function
+
     Function NewFolder() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "dupes" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(d)
