@@ -47,14 +47,14 @@ Partial Public Class DupesFrm
             MaskList = Split(vFileMask, ModuleLoader.DecryptString(18156), -1, CompareMethod.Binary)
         End If
 
-        ' In the mask-list branch this is True only for the first ScanPath call. In the
-        ' single-pattern branch it stays True for every folder.
-        vStopFolderCnt = True
         ' Suspends notifications, index upkeep and constraints while rows are loaded; EndLoadData
         ' turns them back on.
         FilesDb.BeginLoadData()
         'Scan the Selected folders for the Selected Files
         For x As Int16 = 0 To lst_Folders.Items.Count - 1
+            ' In the mask-list branch this is True only for each search folder's first ScanPath
+            ' call, so its folders are counted once. In the single-pattern branch it stays True.
+            vStopFolderCnt = True
             If ListFolder = String.Empty Then
                 For Each item As String In MaskList
                     ScanPath(CStr(lst_Folders.Items(x)), item)

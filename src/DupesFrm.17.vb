@@ -19,7 +19,7 @@ Partial Public Class DupesFrm
                 SetColName("compare_totalbytes", Dictionary("comparead"), 100)
 
             Case opt_PatternDuplicates.Checked
-                SetColName("compare_data", Dictionary("comparead"), 150)
+                SetColName("Compare_Data", Dictionary("comparead"), 150)
 
             Case YesContact.Checked
                 SetColName("Contact_first", "First name", 50)

@@ -14,7 +14,9 @@ Partial Public Class DupesFrm
 
     ''' <summary>
     ''' Adds the files of one folder that pass the filters to FilesDb, then walks its subfolders
-    ''' when asked. Paths are joined with "\" as everywhere else in the program.
+    ''' when asked. A file's path joins the folder and the name with "\" as everywhere else in the
+    ''' program; a subfolder is walked into by the path that GetDirectories gives, the form in which
+    ''' the folder dialog writes an excluded folder.
     ''' </summary>
     Private Sub ScanPath(ByVal vPath As String, ByVal vMask As String)
         Dim fi As FileInfo
@@ -54,7 +56,7 @@ Partial Public Class DupesFrm
             Next
             If chk_SubFolders.Checked Then
                 For Each d As String In Directory.GetDirectories(vPath)
-                    ScanPath(vPath & "\" & Path.GetFileName(d), vMask)
+                    ScanPath(d, vMask)
                 Next
             End If
         Catch ex As Exception

@@ -646,13 +646,14 @@ Partial Class DupesFrm
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Ext", .DataPropertyName = "Ext", .HeaderText = "Type"})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Group", .DataPropertyName = "Grp", .HeaderText = "Group"})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Modified", .DataPropertyName = "Modified", .HeaderText = "Modified"})
-        Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Compare_Data", .DataPropertyName = "Similarity", .HeaderText = "Similarity"})
-        Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "compare_data", .DataPropertyName = "CRC", .HeaderText = "CRC"})
+        Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Similarity", .DataPropertyName = "Similarity", .HeaderText = "Similarity"})
+        Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "CRC", .DataPropertyName = "CRC", .HeaderText = "CRC"})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "compare_totalbytes", .DataPropertyName = "InternalSize", .HeaderText = "Bytes"})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "TAG_TITLE", .DataPropertyName = "FullDetails", .HeaderText = "Title"})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "TAG_ARTIST", .DataPropertyName = "Artist", .HeaderText = "Artist"})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Compare_path", .DataPropertyName = "Folder", .Visible = False})
         Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "del", .DataPropertyName = "Marked", .Visible = False})
+        Me.ResultList.Columns.Add(New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Compare_Data", .Visible = False})
         AddHandler Me.ResultList.ColumnHeaderMouseClick, AddressOf Me.ResultList_ColumnHeaderMouseClick
         AddHandler Me.ResultList.RowEnter, AddressOf Me.ResultList_RowEnter
         AddHandler Me.ResultList.CellMouseUp, AddressOf Me.ResultList_CellMouseUp

@@ -189,7 +189,7 @@ Partial Class ExportFrm
         Me.TableLayoutPanel1.Controls.Add(Me.txt_path, 1, 7)
         Me.TableLayoutPanel1.Controls.Add(Me.PictureBox1, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.pbar, 1, 10)
-        Me.TableLayoutPanel1.Controls.Add(Me.KryptonPanel2, 1, 11)
+        Me.TableLayoutPanel1.Controls.Add(Me.KryptonPanel2, 0, 11)
         Me.TableLayoutPanel1.Controls.Add(Me.chk_open, 1, 8)
         Me.TableLayoutPanel1.Controls.Add(Me.KryptonLabel1, 1, 6)
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
@@ -266,7 +266,7 @@ Partial Class ExportFrm
         '
         'KryptonPanel2
         '
-        Me.TableLayoutPanel1.SetColumnSpan(Me.KryptonPanel2, 1)
+        Me.TableLayoutPanel1.SetColumnSpan(Me.KryptonPanel2, 2)
         Me.KryptonPanel2.Controls.Add(Me.btn_export)
         Me.KryptonPanel2.Controls.Add(Me.btn_cancel)
         Me.KryptonPanel2.Dock = System.Windows.Forms.DockStyle.Fill

@@ -60,8 +60,8 @@ Public Class ExportFrm
             stream = New StreamWriter(CStr(txt_path.Text))
             stream.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
             stream.WriteLine("<results>")
-            ' The count comes from DupesDb, but cell values come from ResultList at the same
-            ' index, so both must list rows in the same order.
+            ' The count comes from DupesDb; marks and cell values come from ResultList at the
+            ' same index, in the grid's order.
             max = My.Forms.DupesFrm.DupesDb.Rows.Count - 1
 
             For count = 0 To max
@@ -79,9 +79,9 @@ Public Class ExportFrm
                 pbar.Value = count
 
                 If opt_markedFiles.Checked Then
-                    ' In XML the Marked test reads the Marked column of DupesDb. HTML and CSV read
-                    ' the "del" cell of ResultList instead.
-                    If Not CBool(My.Forms.DupesFrm.DupesDb.Rows(count)("Marked")) = True Then Continue For
+                    ' As in HTML and CSV, the Marked test reads the "del" cell of the ResultList row
+                    ' that is written.
+                    If Not CBool(My.Forms.DupesFrm.ResultList("del", count).Value) Then Continue For
                 ElseIf opt_selFiles.Checked Then
                     ' Only the selection state of the "del" cell counts, not the rest of the row.
                     If Not My.Forms.DupesFrm.ResultList("del", count).Selected Then Continue For

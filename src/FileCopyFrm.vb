@@ -231,7 +231,8 @@ Public Class FileCopyFrm
                 If LogOpen Then
                     PrintLine(FileNum, fpath & " > " & SavePath & " done")
                 End If
-                row("Deleted") = "1"
+                ' A moved file has left its folder, so its row is a dead entry; a copied one stays.
+                If Me.Tag <> "Copy" Then row("Deleted") = "1"
             Else
                 If LogOpen Then
                     PrintLine(FileNum, fpath & " > " & SavePath & " failed")

@@ -133,7 +133,8 @@ Public Class FileOpsTests
             Assert.Contains("already exists, file renamed", log)
             Assert.Contains(d & "\b.txt > " & dest & "\" & rel & "\b(1).txt done", log)
             Assert.Equal(dest, File.ReadAllText(Path.Combine(bin, "args")).Trim)
-            Assert.NotNull(f.ResultList.DataSource)
+            Assert.Equal("a/0,b/1,c/2,d/3,e/4", Names(f.DupesDb)) ' copied files stay in place, so their rows stay
+            Assert.Same(f.DupesDb, f.ResultList.DataSource)
         Finally
             CloseMain()
             Environment.SetEnvironmentVariable("PATH", oldPath)

@@ -34,7 +34,7 @@ Public Class ScanTests
         File.WriteAllText(Path.Combine(d, "d.txt"), "other")
         Dim f = StartMain()
         Try
-            f.opt_ByteByByte.Checked = True
+            f.opt_ByteByByte.Checked = True : f.chk_bFileName.Checked = False : f.chk_bFileExt.Checked = False : f.chk_bDateTime.Checked = False
             Dim db = Scan(f, d, "InternalSize")
             Assert.Equal(2, db.Rows.Count)
             Assert.Equal({"a", "b"}, db.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Name"))).OrderBy(Function(n) n).ToArray)
@@ -175,7 +175,7 @@ Public Class ScanTests
             NoFilters(f)
             Assert.Equal({".h.txt", "a.txt", "b.dat", "c.txt", "e.txt"}, Found(f, d, "*.*"))
             Assert.Equal({".h.txt", "a.txt", "c.txt", "e.txt"}, Found(f, d, "*.txt"))
-            f.lst_Exclusions.Items.Add(d & "\skip") : f.chk_HiddenFiles.Checked = True
+            f.lst_Exclusions.Items.Add(Path.Combine(d, "skip")) : f.chk_HiddenFiles.Checked = True
             Assert.Equal({"a.txt", "b.dat", "c.txt"}, Found(f, d, "*.*"))
             f.chk_SubFolders.Checked = False
             Assert.Equal({"a.txt", "b.dat"}, Found(f, d, "*.*"))
@@ -254,7 +254,9 @@ Public Class ScanTests
     <Fact>
     Public Sub ScanFromTheUIStopsAtTheHiddenSort()
         Dim d = NewFolder()
-        Put(d, "a.txt", "same") : Put(d, "b.txt", "same") : Put(d, "c.dat", "same")
+        Put(d, "a.txt", "same") : Put(d, "b.txt", "same") : Put(d, "c.dat", "same") : Put(d, "s\x.dat", "")
+        Dim d2 = NewFolder()
+        Put(d2, "s\y.dat", "")
         Dim f = StartMain()
         Try
             Dim folders = CType(Member(f, "lst_Folders"), KryptonListBox)
@@ -262,12 +264,12 @@ Public Class ScanTests
             Dim seen = Answering(Sub() Click(f, "btn_Search_Click"), DialogResult.Cancel)
             Assert.Contains("17934", seen(0))
             Assert.Equal(2, seen.Count)
-            folders.Items.Add(d)
+            folders.Items.Add(d) : folders.Items.Add(d2)
             NoFilters(f)
             f.cmb_Mask.Text = "*.txt" : f.cmb_DateOptions.SelectedIndex = 0 : f.opt_ByteByByte.Checked = True
             Click(f, "btn_Search_Click")
             WaitFor(Function() Not f.BackgroundWorker1.IsBusy AndAlso CType(Member(f, "Timer2"), Timer).Enabled)
-            Assert.Equal(2, Member(f, "vTotalFiles"))
+            Assert.Equal({2, 4}, {CInt(Member(f, "vTotalFiles")), CInt(Member(f, "vTotalFolders"))}) ' each search folder and its subfolder
             Assert.True(f.m_cancel.Enabled)
             Assert.False(f.BackgroundWorker2.IsBusy)
             Dim ex = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() CallMember(f, "BackgroundWorker1_RunWorkerCompleted", Nothing, Nothing))

@@ -67,6 +67,9 @@ Public Class SessionTests
         End Try
     End Sub
 
+    ''' <summary>Whether the export window showed both its buttons in full.</summary>
+    Private ButtonsShown As Boolean
+
     ''' <summary>
     ''' Opens the export window from the given handler with the choices stored as its Load reads
     ''' them, types the path, presses Export and gives back the message boxes' captions.
@@ -83,6 +86,7 @@ Public Class SessionTests
                                Dim x = Duplicate_Finder_2009.My.MyProject.Forms.ExportFrm
                                If Not x.Visible Then Return
                                t.Stop()
+                               ButtonsShown = {x.btn_export, x.btn_cancel}.All(Function(b) b.Parent.ClientRectangle.Contains(b.Bounds) AndAlso x.ClientRectangle.Contains(x.RectangleToClient(b.RectangleToScreen(b.ClientRectangle))))
                                x.txt_path.Text = file
                                seen = Answering(Sub() x.btn_export.PerformClick())
                                x.Close()
@@ -107,15 +111,11 @@ Public Class SessionTests
             f.ResultList.Rows(names.IndexOf("a")).Selected = True
 
             Assert.Contains("Success|OK", Export(f, "t_export_Click", "All", "HTML", ",", True, o))
+            Assert.True(ButtonsShown)
             Dim html = File.ReadAllText(o)
             Assert.Equal(4, html.Split({"<a href="}, StringSplitOptions.None).Length - 1)
             Assert.Contains("<td><a href=""" & d & "\c.txt"">", html)
             Assert.Contains("<td bgcolor=""MistyRose""><a href=""" & d & "\a.txt"">", html)
-
-            Export(f, "m_export_Click", "Marked", "XML", ",", False, o)
-            Dim xml = File.ReadAllText(o)
-            Assert.Equal(1, xml.Split({"<result>"}, StringSplitOptions.None).Length - 1)
-            Assert.Contains("<FilePath>" & d & "\b.txt</FilePath>", xml)
 
             Export(f, "m_export_Click", "Selected", "Delimited", ";", False, o)
             Dim lines = File.ReadAllLines(o)
@@ -123,6 +123,14 @@ Public Class SessionTests
             Assert.StartsWith("""File Name"";""File Path"";", lines(0))
             Assert.StartsWith("""a"";""" & d & "\a.txt"";", lines(1))
             Assert.Equal(";", GetSetting("Duplicate Finder", "File Types", "Seperater"))
+
+            f.ResultList.Sort(f.ResultList.Columns(2), ComponentModel.ListSortDirection.Ascending) ' b: grid row 1, DupesDb row 3
+            Export(f, "m_export_Click", "Marked", "XML", ",", False, o)
+            Dim xml As New Xml.XmlDocument
+            xml.Load(o)
+            Assert.Equal(d & "\b.txt", xml.SelectSingleNode("/results/result/FilePath").InnerText)
+            Assert.Equal("100", xml.SelectSingleNode("/results/result/Similarity").InnerText)
+            Assert.Equal(1, xml.SelectNodes("//result").Count)
 
             Export(f, "m_export_Click", "Marked", "Delimited", ",", False, o)
             lines = File.ReadAllLines(o)

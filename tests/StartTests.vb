@@ -120,7 +120,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub ExclusionsAndFiltersLimitTheFilesScanned()
-        Dim d = NewFolder(), ex = d & "\ex", other = NewFolder() ' the program joins subfolders with "\"
+        Dim d = NewFolder(), ex = Path.Combine(d, "ex"), other = NewFolder() ' as the folder dialog gives it
         Directory.CreateDirectory(Path.Combine(d, "ex"))
         For Each n In {"a.txt", "b.txt", "c.log", ".h.txt", "ex/e.txt", "old.txt"}
             File.WriteAllBytes(Path.Combine(d, n), New Byte(If(n = "a.txt", 1000, 5000)) {})
