@@ -100,6 +100,7 @@ Partial Public Class DupesFrm
             ' GetWindowsDirectory returns how many characters it wrote, and Mid cuts the buffer
             ' down to that length. For example, a return of 10 for "C:\Windows" keeps 10
             ' characters. A return of 0 (failure) leaves WinDir empty.
+            WinDir = Space(255)
             num = GetWindowsDirectory(WinDir, 255)
             WinDir = Mid(WinDir, 1, CInt(num))
 

@@ -213,8 +213,10 @@ Partial Public Class DupesFrm
                 Split1.Panel1MinSize = grp_SearchOptions.PreferredSize.Width
                 Split1.SplitterDistance = grp_SearchOptions.PreferredSize.Width
             End If
-            Split1.ResumeLayout()
         Catch ex As Exception
+        Finally
+            ' Layout resumes even when a splitter setter throws.
+            Split1.ResumeLayout()
         End Try
 
     End Sub

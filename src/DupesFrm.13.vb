@@ -233,6 +233,7 @@ Partial Public Class DupesFrm
             ' On any read failure the rows gathered so far are discarded, so the caller gets an
             ' empty table, never a partial listing.
             Task2dbClone.Clear()
+            If FileStrm IsNot Nothing Then FileStrm.Close()
             My.Forms.ErrorLog.WriteLog(CStr(Err.Number), "Cycles.Zip", Err.GetException.ToString, FileName)
         End Try
 
@@ -244,9 +245,9 @@ Partial Public Class DupesFrm
         Dim Nii As Short
         Dim ExItems As ListBox.ObjectCollection = CType(Me.lst_Exclusions, ListBox).Items
         For Nii = 0 To ExItems.Count - 1
-            ' Case-insensitive prefix match on characters, e.g. "C:\Temp" also matches
-            ' "C:\Temporary".
-            If LCase(Mid(vDir, 1, Len(ExItems.Item(Nii).ToString))) = LCase(ExItems.Item(Nii).ToString) Then
+            ' Case-insensitive match of the folder and the folders below it, e.g. "C:\Temp" matches
+            ' "C:\Temp\a" but not "C:\Temporary".
+            If LCase(vDir & Path.DirectorySeparatorChar).StartsWith(LCase(ExItems.Item(Nii).ToString.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar)) Then
                 Return True
             End If
         Next
@@ -260,16 +261,18 @@ Partial Public Class DupesFrm
     Private Function CreateBoxImg(ByVal NewColor As System.Drawing.Color, Optional ByVal ZeroSize As Short = 0) As Image
 
         Dim Gobj As Graphics, pImg As Bitmap, brect As Rectangle
+        Dim Brush As New SolidBrush(NewColor)
         pImg = New Bitmap(16, 16, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
         Gobj = Graphics.FromImage(pImg)
 
         If ZeroSize = 1 Then
             brect = New Rectangle(0, 0, 0, 0)
-            Gobj.FillRectangle(New SolidBrush(NewColor), brect)
+            Gobj.FillRectangle(Brush, brect)
         Else
             brect = New Rectangle(0, 0, 16, 16)
-            Gobj.FillRectangle(New SolidBrush(NewColor), brect)
+            Gobj.FillRectangle(Brush, brect)
         End If
+        Brush.Dispose()
         Gobj.Dispose()
         Gobj = Nothing
         Return pImg

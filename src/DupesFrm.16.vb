@@ -99,8 +99,8 @@ Partial Public Class DupesFrm
                 ' Storing into a Short rounds, so 171 / 2 = 85.5 becomes 86.
                 tfiletot = tfiletot / vCnt
 
-                ' The scan for this row ends at the first later row that fails a threshold.
-                If Not Dupes Then Exit For
+                ' A later row that fails a threshold is skipped; the rows after it are still compared.
+                If Not Dupes Then Continue For
 
                 ' The base row is added once, ahead of its first match. Each match is then added
                 ' with its averaged score as text.
@@ -312,7 +312,7 @@ Partial Public Class DupesFrm
 
         max = Len(Trim(string1))
 
-        If max < Len(string2) Then max = Len(Trim(string2))
+        If max < Len(Trim(string2)) Then max = Len(Trim(string2))
 
         If max = 0 Then
             Return 100

@@ -70,11 +70,11 @@ Partial Public Class DupesFrm
 
         End Select
 
-        ' Runs after every mode, so the header and width set here replace any earlier setting on
-        ' this column, including the PDF and pattern cases.
+        ' Runs after every mode. The header is cleared only where no case above has named this
+        ' column, so the pattern and PDF text headers stay.
         If Me.DeepAnalyzeRadio.Checked Then
             SetColName("Compare_Data", "2nd Folder Match, Copy", 30)
-        Else
+        ElseIf Not (opt_PatternDuplicates.Checked OrElse (YesPDF.Checked AndAlso PdftextToolStripMenuItem.Checked)) Then
             SetColName("Compare_Data", "", 30)
         End If
     End Sub

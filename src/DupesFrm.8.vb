@@ -7,7 +7,7 @@ Partial Public Class DupesFrm
 
 #Region "List box mark Folders"
     Private Sub btn_tMarkFolders_Click(sender As Object, e As EventArgs)
-        If DupesDb.Rows.Count = 0 Then Exit Sub
+        If DupesDb.Rows.Count = 0 OrElse ResultList.SelectedRows.Count = 0 Then Exit Sub
 
         Dim strFolder As String = ResultList("ColFullPath", ResultList.SelectedRows(0).Index).Value.ToString
 
@@ -25,14 +25,14 @@ Partial Public Class DupesFrm
     End Sub
 
     Private Sub btn_tMarkSubFolders_Click(sender As Object, e As EventArgs)
-        If DupesDb.Rows.Count = 0 Then Exit Sub
+        If DupesDb.Rows.Count = 0 OrElse ResultList.SelectedRows.Count = 0 Then Exit Sub
 
         Dim strFolder As String = ResultList("ColFullPath", ResultList.SelectedRows(0).Index).Value.ToString
 
         For intCount As Integer = 0 To ResultList.Rows.Count - 1
-            ' Prefix match: every row whose path begins with the selected row's path is marked,
-            ' including that folder itself.
-            If Mid(CStr(ResultList("ColFullPath", intCount).Value), 1, Len(strFolder)) = strFolder Then
+            ' Every row in the selected row's folder or in a folder below it is marked; a sibling
+            ' such as "C:\ab" beside "C:\a" is not.
+            If (ResultList("ColFullPath", intCount).Value & IO.Path.DirectorySeparatorChar).StartsWith(strFolder.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar) Then
                 Dim intLinkIndex As Integer = CInt(ResultList("LinkIndex", intCount).Value)
                 DupesDb.Rows(intLinkIndex)("Marked") = True
             End If

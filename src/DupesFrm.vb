@@ -20,8 +20,8 @@ Partial Class DupesFrm
     ''' </summary>
     Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" ( _
     ByVal lpBuffer As String, _
-    ByVal nSize As Long) _
-    As Long
+    ByVal nSize As Integer) _
+    As Integer
 
     ''' <summary>
     ''' The real API returns a BOOL, so any nonzero Int32 means success. On zero, the error is

@@ -92,8 +92,9 @@ Public Class ExportFrm
                 For i As Integer = 2 To My.Forms.DupesFrm.ResultList.ColumnCount - 1
                     If My.Forms.DupesFrm.ResultList.Columns(i).Visible = True Then
                         ' Spaces are removed from the header to form the tag name, for example
-                        ' "File Path" becomes <FilePath>.
-                        str = CStr("<" & My.Forms.DupesFrm.ResultList.Columns(i).HeaderText.Replace(" ", "") & ">" & My.Forms.DupesFrm.ResultList(i, count).Value & "</" & My.Forms.DupesFrm.ResultList.Columns(i).HeaderText.Replace(" ", "") & ">")
+                        ' "File Path" becomes <FilePath>; the value is escaped, so "R&D" is written
+                        ' as R&amp;D.
+                        str = CStr("<" & My.Forms.DupesFrm.ResultList.Columns(i).HeaderText.Replace(" ", "") & ">" & Security.SecurityElement.Escape(My.Forms.DupesFrm.ResultList(i, count).Value & "") & "</" & My.Forms.DupesFrm.ResultList.Columns(i).HeaderText.Replace(" ", "") & ">")
                         stream.WriteLine(str)
                     End If
                 Next
@@ -222,10 +223,9 @@ Public Class ExportFrm
                     str = str & """" & My.Forms.DupesFrm.ResultList.Columns(i).HeaderText & """" & txt_sep.Text
                 End If
             Next
-            ' This drops exactly one trailing character, so it assumes a one-character separator.
-            ' For example, "a","b", becomes "a","b". With no visible column from index 2 on, str
-            ' is empty and Substring throws.
-            str = str.Substring(0, str.Length - 1)
+            ' This drops the trailing separator, whatever its length. For example, "a","b", becomes
+            ' "a","b". With no visible column from index 2 on, str is empty and Substring throws.
+            str = str.Substring(0, str.Length - txt_sep.Text.Length)
             stream.WriteLine(str)
 
             For X = 0 To My.Forms.DupesFrm.ResultList.RowCount - 1
@@ -252,8 +252,8 @@ Public Class ExportFrm
                         str = CStr(str & """" & My.Forms.DupesFrm.ResultList(i, X).Value & """" & txt_sep.Text)
                     End If
                 Next
-                ' The same one-character trim applies to each data row.
-                str = str.Substring(0, str.Length - 1)
+                ' The same trim applies to each data row.
+                str = str.Substring(0, str.Length - txt_sep.Text.Length)
                 stream.WriteLine(str)
             Next
 

@@ -257,6 +257,8 @@ Public Class FileCopyFrm
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Timer1.Enabled = False
+        ' An error that ended the worker early is shown; rows moved before it are still purged below.
+        If e.Error IsNot Nothing Then General_Functions.NewMsgBox(e.Error.Message, 0)
         If IntelliLock.Licensing.EvaluationMonitor.CurrentLicense.TrialRestricted Then
             If IntelliLock.Licensing.EvaluationMonitor.CurrentLicense.LicenseStatus <> IntelliLock.Licensing.LicenseStatus.EvaluationMode Then
                 ' The count-limit message takes precedence over the size message.

@@ -43,8 +43,9 @@ Module General_Functions
                 msg.btn_Buy.Visible = True
                 ' Only this case reports the dialog result. It returns here and never reaches the
                 ' shared Return False.
-                If msg.ShowDialog = DialogResult.Cancel Then Return True
-                Return False
+                Dim Result As DialogResult = msg.ShowDialog
+                msg.Dispose()
+                Return Result = DialogResult.Cancel
             Case "Server Error"
                 msg = New MsgFrm
                 msg.Text = "Server Error"

@@ -33,7 +33,7 @@ Public Class RenameFrm
     End Sub
     Private Sub renameFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.txt_PreFix.Text = GetSetting("RalreLor", "RenPre", "PFix", CStr("_"))
-        Me.txt_PostFix.Text = GetSetting("RalreLor", "RenPost", "PFix", CStr(True))
+        Me.txt_PostFix.Text = GetSetting("RalreLor", "RenPost", "PFix", CStr("_"))
 
         ' CBool throws InvalidCastException if the stored value is not a Boolean string such as
         ' "True" or "False".

@@ -148,6 +148,14 @@ Public Class FileOpsTests
         Try
             Dim db = Scan(f, d)
             Mark(f, 1, 4)
+            ' A destination that is a file: making the first folder throws, and the error is shown.
+            Assert.Contains(Driving(Of FileCopyFrm)(Sub() Click(f, "t_move_Click"),
+                                                    Sub(c)
+                                                        c.chk_CopyStructure.Checked = True : c.chk_SaveLog.Checked = False : c.chk_OpenFile.Checked = False
+                                                        c.txt_path.Text = Path.Combine(d, "a.txt")
+                                                        c.btn_Start.PerformClick()
+                                                    End Sub), Function(m) m.Contains("a.txt"))
+            WaitFor(Function() Not f.BackgroundWorker3.IsBusy)
             Driving(Of FileCopyFrm)(Sub() Click(f, "t_move_Click"),
                                     Sub(c)
                                         c.chk_CopyStructure.Checked = False : c.chk_SaveLog.Checked = False : c.chk_OpenFile.Checked = False

@@ -94,8 +94,9 @@ Public Class MarkingTests
             SelectRows(f, 0)
             CallMember(f, "ResultList_KeyUp", f.ResultList, New KeyEventArgs(Keys.Enter))
             Assert.Equal("00", Marks(f))
-            ' Mark Folder takes the selected row's folder only, Mark Subfolders also the folders below.
-            Fill(f, {1, 10, 0, "a"}, {1, 20, 1, Path.Combine("a", "b")}, {2, 30, 2, "c"})
+            ' Mark Folder takes the selected row's folder only, Mark Subfolders also the folders below
+            ' but not the sibling "ab".
+            Fill(f, {1, 10, 0, "a"}, {1, 20, 1, Path.Combine("a", "b")}, {2, 30, 2, "ab"})
             SelectRows(f, 0)
             f.mnu_MarkFolder.PerformClick()
             Assert.Equal("100", Marks(f))

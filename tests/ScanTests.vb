@@ -83,7 +83,8 @@ Public Class ScanTests
 
     ''' <summary>
     ''' The music mask is hidden, so the test scans with "*.*". Title and artist must both reach
-    ''' 90%; the WMA file's tags come through the ASF header reader.
+    ''' 90%; the WMA file's tags come through the ASF header reader. a is compared with every later
+    ''' row, so f joins it past d and e, which fail.
     ''' </summary>
     <Fact>
     Public Sub MusicGroupsSimilarTags()
@@ -93,14 +94,15 @@ Public Class ScanTests
         Tagged(d, "c.mp3", "Yellow Submarin", "Beatles")
         Tagged(d, "d.mp3", "Help", "Beatles")
         Tagged(d, "e.mp3", "Yellow Submarine", "Rolling Stones")
+        Tagged(d, "f.mp3", "Yellow Submarine", "Beatles")
         Dim f = StartMain()
         Try
             f.opt_MusicDuplicates.Checked = True
             f.chk_mTitle.Checked = True : f.txt_mTitle.Value = 90
             f.chk_mArtist.Checked = True : f.txt_mArtist.Value = 90 : f.chk_mAlbum.Checked = False
-            Dim db = Scan(f, d, "Title, Artist")
-            Assert.Equal({"1:a.mp3", "1:b.wma", "1:c.mp3"}, Groups(db))
-            Assert.Equal({"97", "97", "mTitle"}, db.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Similarity"))).OrderBy(Function(s) s).ToArray)
+            Dim db = Scan(f, d, "Name")
+            Assert.Equal({"1:a.mp3", "1:b.wma", "1:c.mp3", "1:f.mp3"}, Groups(db))
+            Assert.Equal({"100", "100", "97", "mTitle"}, db.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Similarity"))).OrderBy(Function(s) s).ToArray)
         Finally
             CloseMain()
         End Try

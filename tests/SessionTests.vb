@@ -8,9 +8,10 @@ Public Class SessionTests
         RunScan(f, folder, "InternalSize")
     End Sub
 
-    ''' <summary>Two groups: c, d (group 1) and a, b (group 2).</summary>
+    ''' <summary>Two groups: c, d (group 1) and a, b (group 2), in a folder whose name XML escapes.</summary>
     Private Function Folder() As String
-        Dim d = NewFolder()
+        Dim d = Path.Combine(NewFolder(), "R&D")
+        Directory.CreateDirectory(d)
         For Each n In {"a", "b"} : File.WriteAllText(Path.Combine(d, n & ".txt"), "same content") : Next
         For Each n In {"c", "d"} : File.WriteAllText(Path.Combine(d, n & ".txt"), "other") : Next
         Return d
