@@ -245,13 +245,20 @@ Partial Public Class DupesFrm
         Dim Nii As Short
         Dim ExItems As ListBox.ObjectCollection = CType(Me.lst_Exclusions, ListBox).Items
         For Nii = 0 To ExItems.Count - 1
-            ' Case-insensitive match of the folder and the folders below it, e.g. "C:\Temp" matches
-            ' "C:\Temp\a" but not "C:\Temporary".
-            If LCase(vDir & Path.DirectorySeparatorChar).StartsWith(LCase(ExItems.Item(Nii).ToString.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar)) Then
+            ' Case-insensitive, so "c:\temp\a" is excluded by "C:\Temp".
+            If IsInFolder(vDir, ExItems.Item(Nii).ToString, StringComparison.OrdinalIgnoreCase) Then
                 Return True
             End If
         Next
         Return False
+    End Function
+
+    ''' <summary>
+    ''' True when vPath is vFolder or a folder below it: "C:\Temp" holds "C:\Temp\a" but not
+    ''' "C:\Temporary".
+    ''' </summary>
+    Private Function IsInFolder(ByVal vPath As String, ByVal vFolder As String, ByVal Comparison As StringComparison) As Boolean
+        Return (vPath & Path.DirectorySeparatorChar).StartsWith(vFolder.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar, Comparison)
     End Function
 
     ''' <summary>

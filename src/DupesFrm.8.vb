@@ -32,7 +32,7 @@ Partial Public Class DupesFrm
         For intCount As Integer = 0 To ResultList.Rows.Count - 1
             ' Every row in the selected row's folder or in a folder below it is marked; a sibling
             ' such as "C:\ab" beside "C:\a" is not.
-            If (ResultList("ColFullPath", intCount).Value & IO.Path.DirectorySeparatorChar).StartsWith(strFolder.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar) Then
+            If IsInFolder(CStr(ResultList("ColFullPath", intCount).Value), strFolder, StringComparison.Ordinal) Then
                 Dim intLinkIndex As Integer = CInt(ResultList("LinkIndex", intCount).Value)
                 DupesDb.Rows(intLinkIndex)("Marked") = True
             End If
