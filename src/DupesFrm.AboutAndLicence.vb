@@ -10,18 +10,10 @@ Imports ComponentFactory.Krypton.Docking
 Imports ComponentFactory.Krypton.Command
 Imports ComponentFactory.Krypton.Ribbon.ColorTables
 Imports WMPLib
-Imports Duplicate_Finder_2009.IO_Functions
-Imports Duplicate_Finder_2009.Folder_Functions
-Imports Duplicate_Finder_2009.String_Functions
-Imports Duplicate_Finder_2009.Shell_Functions
 Imports Duplicate_Finder_2009.My.Resources
-Imports Duplicate_Finder_2009.MusicTagWriter
-Imports Duplicate_Finder_2009.MediaTagWriter
-Imports Duplicate_Finder_2009.ZipFunctions
 Imports ICSharpCode.SharpZipLib.Zip
 Imports ICSharpCode.SharpZipLib.Core
 Imports IntelliLock.Licensing
-Imports Duplicate_Finder_2009.Microsoft.Samples
 
 Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm

@@ -2,9 +2,6 @@ Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
 
-#Region " Windows Form Designer generated code "
-
-#End Region
 
     Public Sub AssignNames()
 

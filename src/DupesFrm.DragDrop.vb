@@ -1,5 +1,3 @@
-Imports Duplicate_Finder_2009.Scan
-Imports Duplicate_Finder_2009.Functions
 Imports ComponentFactory.Krypton.Toolkit
 Imports System.Security.Cryptography
 Imports System.Windows.Forms
@@ -7,10 +5,6 @@ Imports System.ComponentModel
 Partial Public Class DupesFrm
     Inherits KryptonForm
 
-#Region "Variables"
-
-
-#End Region
 
 #Region "Private Sub Methods"
 

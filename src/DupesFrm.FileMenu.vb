@@ -8,7 +8,6 @@ Imports ICSharpCode.SharpZipLib.Core
 Imports ICSharpCode.SharpZipLib.Zip
 Imports ComponentFactory.Krypton
 Imports ComponentFactory.Krypton.Toolkit
-Imports UltraID3Lib
 Imports WMPLib
 Imports System.Environment
 Imports Microsoft.Samples.MediaCatalog
@@ -16,13 +15,6 @@ Imports System.Security.Principal
 Partial Public Class DupesFrm
     Inherits KryptonForm
 
-#Region "Vars"
-#Region "Consts"
-
-#End Region
-#Region "SHShell"
-#End Region
-#End Region
 #Region "Methods"
 
     Public Sub FlushMemory()

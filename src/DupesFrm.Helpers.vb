@@ -8,11 +8,6 @@ Partial Public Class DupesFrm
 
 
 
-#Region "File Properties"
-
-
-
-#End Region
 
 
 #Region "General Ops"

@@ -3,10 +3,6 @@ Imports System.IO
 Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-#Region " Variable Declarations "
-
-
-#End Region
 
 #Region " Open Un-Dupe Session "
 

@@ -4,8 +4,6 @@ Imports Licensing
 Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-#Region " Code I Added (Not In Designer) "
-#End Region
 
 #Region "Save Session"
 
@@ -138,9 +136,6 @@ Partial Public Class DupesFrm
 
 #End Region
 
-#Region " Code I Removed (Designer) "
-
-#End Region
 
 #Region "Export"
     Private Sub m_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -3,8 +3,6 @@ Imports Licensing
 
 Partial Public Class DupesFrm
     Inherits KryptonForm
-#Region " Public Declarations "
-#End Region
     Private Sub Start_Scanning()
         ' With no folders there is nothing to scan, so the add-path dialog opens and scanning does
         ' not start.

@@ -1,14 +1,8 @@
-Imports Duplicate_Finder_2009.FindDupes
-Imports Duplicate_Finder_2009.CommonCode
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Public Class DupesFrm
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-#Region "Declarations"
-
-
-#End Region
 
 
     Private Sub MainFrm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
