@@ -27,17 +27,17 @@ Public Class DeadEntriesFrm
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         ' Counts rows per DBID, growing the array to the highest DBID seen; for DBIDs 0, 0, 3 it
         ' ends as {2, 0, 0, 1}.
-        Dim TopIndex() As Int16 = New Int16() {0}
+        Dim GroupSizes() As Int16 = New Int16() {0}
         Dim CurrentID As Integer = 0
         Try
             For i As Integer = 0 To DupesFrm.DupesDb.Rows.Count - 1
                 If CurrentID <> DupesFrm.DupesDb.Rows(i)(DupesStr_Fields.DBID) Then
                     CurrentID = CInt(DupesFrm.DupesDb.Rows(i)(DupesStr_Fields.DBID))
-                    If UBound(TopIndex, 1) < CurrentID Then
-                        ReDim Preserve TopIndex(CurrentID)
+                    If UBound(GroupSizes, 1) < CurrentID Then
+                        ReDim Preserve GroupSizes(CurrentID)
                     End If
                 End If
-                TopIndex(CurrentID) += 1
+                GroupSizes(CurrentID) += 1
             Next
         Catch ex As Exception
         End Try
@@ -46,7 +46,7 @@ Public Class DeadEntriesFrm
             ' Groups counted as holding one file are dropped.
             For i As Integer = DupesFrm.DupesDb.Rows.Count - 1 To 0 Step -1
                 CurrentID = CInt(DupesFrm.DupesDb.Rows(i)(DupesStr_Fields.DBID))
-                If TopIndex(CurrentID) = 1 Then
+                If GroupSizes(CurrentID) = 1 Then
                     DupesFrm.DupesDb.Rows(i).Delete()
                 End If
             Next

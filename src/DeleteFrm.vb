@@ -88,16 +88,12 @@ Public Class DeleteFrm
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim dr As DataRow
-        Dim sec As Boolean
-        Dim FLen As Short
+        Dim LogOpen As Boolean
+        Dim FileNum As Short
         Dim logfile As String
-        Dim msg As String
-        Dim LogName As String
 
-        msg = ""
-        LogName = ""
         logfile = String.Empty
-        sec = False
+        LogOpen = False
 
         '-- Create Log file
         If chk_SaveLog.Checked Then
@@ -106,20 +102,20 @@ Public Class DeleteFrm
             logfile = "\DeleteLog" & CStr(Now) & ".txt"
             logfile = txt_Log.Text & logfile.Replace(":", "-").Replace("/", "-")
             Try
-                FLen = CShort(FreeFile())
-                FileOpen(FLen, logfile, OpenMode.Output)
-                PrintLine(FLen, "Duplicate file deletion log")
+                FileNum = CShort(FreeFile())
+                FileOpen(FileNum, logfile, OpenMode.Output)
+                PrintLine(FileNum, "Duplicate file deletion log")
                 If chk_SendTo.Checked Then
-                    PrintLine(FLen, "Mode: files sent to the Recycle Bin")
+                    PrintLine(FileNum, "Mode: files sent to the Recycle Bin")
                 Else
-                    PrintLine(FLen, "Mode: files deleted permanently")
+                    PrintLine(FileNum, "Mode: files deleted permanently")
                 End If
-                PrintLine(FLen, "-------------------------------------------------")
-                ' sec becomes true only once the header is written; every later PrintLine is
+                PrintLine(FileNum, "-------------------------------------------------")
+                ' LogOpen becomes true only once the header is written; every later PrintLine is
                 ' guarded by it.
-                sec = True
+                LogOpen = True
             Catch ex As Exception
-                sec = False
+                LogOpen = False
                 General_Functions.NewMsgBox("The log file could not be created: " & logfile, 0)
             End Try
         End If
@@ -149,8 +145,8 @@ Public Class DeleteFrm
                     End If
                     '-- Skip files that are too big
                     If dr.Item("InternalSize") > 2097152 Then
-                        If sec = True Then
-                            PrintLine(FLen, Trim(Path & "  (skipped: file larger than 2 MB)"))
+                        If LogOpen = True Then
+                            PrintLine(FileNum, Trim(Path & "  (skipped: file larger than 2 MB)"))
                         End If
                         DelCnt1 += 1
                         Continue For
@@ -164,8 +160,8 @@ Public Class DeleteFrm
                     End If
                     '-- Skip files that are too big
                     If dr.Item("InternalSize") > 2097152 Then
-                        If sec = True Then
-                            PrintLine(FLen, Trim(Path & "  (skipped: file larger than 2 MB)"))
+                        If LogOpen = True Then
+                            PrintLine(FileNum, Trim(Path & "  (skipped: file larger than 2 MB)"))
                         End If
                         DelCnt1 += 1
                         Continue For
@@ -183,12 +179,12 @@ Public Class DeleteFrm
                     '-- Send file to recycle bin instead of deleting
                     My.Computer.FileSystem.DeleteFile(Path, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
                     If IO.File.Exists(Path) Then
-                        If sec = True Then
-                            PrintLine(FLen, Trim(Path & "  -> FAILED"))
+                        If LogOpen = True Then
+                            PrintLine(FileNum, Trim(Path & "  -> FAILED"))
                         End If
                     Else
-                        If sec = True Then
-                            PrintLine(FLen, Trim(Path & "  -> Recycle Bin"))
+                        If LogOpen = True Then
+                            PrintLine(FileNum, Trim(Path & "  -> Recycle Bin"))
                         End If
                         '-- Update as deleted in Recycle Bin
                         dr.Item("Deleted") = "1"
@@ -197,12 +193,12 @@ Public Class DeleteFrm
                     '-- Delete
                     My.Computer.FileSystem.DeleteFile(Path, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently, FileIO.UICancelOption.DoNothing)
                     If IO.File.Exists(Path) Then
-                        If sec = True Then
-                            PrintLine(FLen, Trim(Path & "  -> FAILED"))
+                        If LogOpen = True Then
+                            PrintLine(FileNum, Trim(Path & "  -> FAILED"))
                         End If
                     Else
-                        If sec = True Then
-                            PrintLine(FLen, Trim(Path & "  -> Deleted"))
+                        If LogOpen = True Then
+                            PrintLine(FileNum, Trim(Path & "  -> Deleted"))
                         End If
                         dr.Item("Deleted") = "1"
                     End If
@@ -210,15 +206,15 @@ Public Class DeleteFrm
 
             Catch ex As Exception
                 MsgBox(ex.Message)
-                If sec = True Then
-                    PrintLine(FLen, Trim(Path & "  -> ERROR"))
+                If LogOpen = True Then
+                    PrintLine(FileNum, Trim(Path & "  -> ERROR"))
                 End If
             End Try
         Next
 
         ' The next Start selects the rows again.
         MarkedItems = Nothing
-        FileClose(FLen)
+        FileClose(FileNum)
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
@@ -234,7 +230,7 @@ Public Class DeleteFrm
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        Dim copykeep As DeadEntriesFrm
+        Dim DeadEntries As DeadEntriesFrm
 
         Timer1.Enabled = False
 
@@ -263,8 +259,8 @@ Public Class DeleteFrm
 
         ' The dialog closes before the dead-entries window opens modally.
         Me.Close()
-        copykeep = New DeadEntriesFrm
-        copykeep.ShowDialog()
+        DeadEntries = New DeadEntriesFrm
+        DeadEntries.ShowDialog()
     End Sub
 
     Private Sub ButtonSpecAny1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSpecAny1.Click

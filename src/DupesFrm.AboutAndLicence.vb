@@ -40,9 +40,8 @@ Partial Public Class DupesFrm
 
 
 Private Sub donation_page_menu_Item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' The licence file is expected under Data beside the executable. Style 1 opens the window
-        ' normal with focus.
-        Shell("explorer """ & System.Windows.Forms.Application.StartupPath & "\Data\License.txt", 1)
+        ' The licence file is expected under Data beside the executable.
+        Shell("explorer """ & System.Windows.Forms.Application.StartupPath & "\Data\License.txt", AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub Btn_Latest_Version_check_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -62,7 +61,7 @@ Private Sub donation_page_menu_Item_Click(ByVal sender As System.Object, ByVal e
     ''' <summary>
     ''' Only Escape is handled; every other key passes through with no effect.
     ''' </summary>
-    Private Sub MenuCancel_Click(ByVal sender As System.Object, ByVal e As KeyEventArgs)
+    Private Sub MainFrm_KeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
             Dim cancel As New DialogResult
             ' Yes is the default button, so pressing Enter at the prompt confirms the stop.
@@ -73,7 +72,7 @@ Private Sub donation_page_menu_Item_Click(ByVal sender As System.Object, ByVal e
             If (cancel = DialogResult.Yes) Then
 
                 ' The start controls are re-enabled and the cancel controls disabled before
-                ' cancel_method runs. Answering No leaves the scan and all four controls as they
+                ' DoCancel is set. Answering No leaves the scan and all four controls as they
                 ' were.
                 Me.m_scan.Enabled = True
                 Me.t_btn_Scan.Enabled = True

@@ -8,16 +8,13 @@ Partial Public Class DupesFrm
 
    
    
-    '---------------------------------------------------------------------------------
-    'Duplicates Section variables
-    '----------------------------------------------------------------------------------
 
 
     ''' <summary>
     ''' Copies one scanned file row into DupesDb and records its group colour slot at the same
     ''' index.
     ''' </summary>
-    Private Sub AddToList(ByVal vTable As DataRow, ByVal Similarity As String, ByVal Grp As Integer, Optional ByVal vCrc As String = "")
+    Private Sub AddToList(ByVal vRow As DataRow, ByVal Similarity As String, ByVal Grp As Integer, Optional ByVal vCrc As String = "")
 
         'Initiate Row
         dtrRow = DupesDb.NewRow
@@ -26,47 +23,47 @@ Partial Public Class DupesFrm
 
         dtrRow("Added") = False
 
-        dtrRow("Name") = vTable("Name")
+        dtrRow("Name") = vRow("Name")
 
-        dtrRow("Ext") = vTable.Item("Ext")
+        dtrRow("Ext") = vRow.Item("Ext")
 
-        dtrRow("Size") = ConvertFS(vTable.Item("InternalSize"))
+        dtrRow("Size") = ConvertFS(vRow.Item("InternalSize"))
 
-        dtrRow("Folder") = vTable("Folder")
+        dtrRow("Folder") = vRow("Folder")
 
         ' The same Grp is also stored in a Short array below, so values above 32767 throw
         ' OverflowException there.
         dtrRow("Grp") = Grp
 
-        dtrRow("InternalExt") = vTable.Item("InternalExt")
+        dtrRow("InternalExt") = vRow.Item("InternalExt")
 
         ' FilesDb holds Modified and Duration as text, but DupesDb types them as Date and Double.
         ' The row setter converts them and throws on text it cannot parse.
-        dtrRow("Modified") = vTable.Item("Modified")
+        dtrRow("Modified") = vRow.Item("Modified")
 
-        dtrRow("FullName") = vTable.Item("FullName")
+        dtrRow("FullName") = vRow.Item("FullName")
 
-        dtrRow("FullNameLower") = vTable.Item("FullNameLower")
+        dtrRow("FullNameLower") = vRow.Item("FullNameLower")
 
-        dtrRow("InternalSize") = vTable.Item("InternalSize")
+        dtrRow("InternalSize") = vRow.Item("InternalSize")
 
-        dtrRow("Artist") = vTable.Item("Artist")
+        dtrRow("Artist") = vRow.Item("Artist")
 
         dtrRow("Similarity") = Similarity
 
         dtrRow("CRC") = vCrc
 
-        dtrRow("Number") = vTable.Item("Number")
+        dtrRow("Number") = vRow.Item("Number")
 
-        dtrRow("FullDetails") = vTable.Item("FullDetails")
+        dtrRow("FullDetails") = vRow.Item("FullDetails")
 
         ' Line is the Size text up to its last space plus one space, so "1.5 MB" gives "1.5 ".
         ' Size must contain a space, or Substring(0, -1) throws.
-        dtrRow("Line") = vTable("Size").ToString.Substring(0, vTable("Size").ToString.LastIndexOf(" ")) & " "
+        dtrRow("Line") = vRow("Size").ToString.Substring(0, vRow("Size").ToString.LastIndexOf(" ")) & " "
         ' Count is read before Rows.Add, so Dt is this row's zero-based position in DupesDb.
         dtrRow("Dt") = DupesDb.Rows.Count
 
-        dtrRow("Duration") = vTable.Item("Duration")
+        dtrRow("Duration") = vRow.Item("Duration")
         dtrRow("Marked") = 0
 
         DupesDb.Rows.Add(dtrRow)
@@ -78,7 +75,7 @@ Partial Public Class DupesFrm
         ' bound to Count, so one spare slot always sits past the last row.
         GrpColorArray(DupesDb.Rows.Count - 1) = Grp
 
-        vTable = Nothing
+        vRow = Nothing
         dtrRow = Nothing
     End Sub
 

@@ -694,7 +694,7 @@ Partial Class DupesFrm
         AddHandler Me.FormClosing, AddressOf Me.MainFrm_FormClosing
         AddHandler Me.DragEnter, AddressOf Me.MainFrm_DragEnter
         AddHandler Me.DragDrop, AddressOf Me.MainFrm_DragDrop1
-        AddHandler Me.KeyDown, AddressOf Me.MenuCancel_Click
+        AddHandler Me.KeyDown, AddressOf Me.MainFrm_KeyDown
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

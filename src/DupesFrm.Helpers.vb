@@ -20,16 +20,11 @@ Partial Public Class DupesFrm
     ''' </summary>
     Private Sub grp_Preview_CollapsedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim Split2 As KryptonSplitContainer = CType(Me.Split2, KryptonSplitContainer)
-            Dim FlowPreview As Control = CType(Me.Flow_Preview, Control)
-            Dim PreviewGroup As Control = CType(Me.grp_Preview, Control)
-            Dim BtnTp1 As ToolStripButton = CType(Me.btn_tp1, ToolStripButton)
-
             Split2.SuspendLayout()
             Flow_Preview.SuspendLayout()
-            ' BtnTp1 checked sizes the collapse by the preview group's height; otherwise by its
+            ' btn_tp1 checked sizes the collapse by the preview group's height; otherwise by its
             ' width.
-            If BtnTp1.Checked Then
+            If btn_tp1.Checked Then
                 If Split2.IsSplitterFixed Then
                     Split2.IsSplitterFixed = False
                     Split2.Panel2MinSize = 150
@@ -41,8 +36,8 @@ Partial Public Class DupesFrm
                     Split2.Tag = Split2.SplitterDistance
                     ' Lower Panel2MinSize before moving the splitter, so the new distance fits the
                     ' panel's minimum.
-                    Split2.Panel2MinSize = PreviewGroup.PreferredSize.Height
-                    Split2.SplitterDistance = Me.Height - PreviewGroup.PreferredSize.Height
+                    Split2.Panel2MinSize = grp_Preview.PreferredSize.Height
+                    Split2.SplitterDistance = Me.Height - grp_Preview.PreferredSize.Height
                 End If
             Else
                 If Split2.IsSplitterFixed Then
@@ -52,12 +47,12 @@ Partial Public Class DupesFrm
                 Else
                     Split2.IsSplitterFixed = True
                     Split2.Tag = Split2.SplitterDistance
-                    Split2.Panel2MinSize = PreviewGroup.PreferredSize.Width
-                    Split2.SplitterDistance = Me.Width - PreviewGroup.PreferredSize.Width
+                    Split2.Panel2MinSize = grp_Preview.PreferredSize.Width
+                    Split2.SplitterDistance = Me.Width - grp_Preview.PreferredSize.Width
                 End If
             End If
             Split2.ResumeLayout()
-            FlowPreview.ResumeLayout()
+            Flow_Preview.ResumeLayout()
 
         Catch ex As Exception
         End Try
@@ -115,13 +110,13 @@ Partial Public Class DupesFrm
         End If
 
         ' At least one tag criterion must stay on; Title is the fallback.
-        If Not chk_mTitle.Checked And Not CType(Me.chk_mArtist, KryptonCheckBox).Checked And Not CType(Me.chk_mAlbum, KryptonCheckBox).Checked Then
+        If Not chk_mTitle.Checked And Not Me.chk_mArtist.Checked And Not Me.chk_mAlbum.Checked Then
             chk_mTitle.Checked = True
         End If
 
         ' At least one match criterion must stay on; file name is the fallback.
-        If Not CType(Me.chk_sFileName, KryptonCheckBox).Checked And Not CType(Me.chk_sFileExt, KryptonCheckBox).Checked And Not CType(Me.chk_sDateTime, KryptonCheckBox).Checked And Not CType(Me.chk_sFileSize, KryptonCheckBox).Checked Then
-            CType(Me.chk_sFileName, KryptonCheckBox).Checked = True
+        If Not Me.chk_sFileName.Checked And Not Me.chk_sFileExt.Checked And Not Me.chk_sDateTime.Checked And Not Me.chk_sFileSize.Checked Then
+            Me.chk_sFileName.Checked = True
         End If
 
         SepFound = 0
@@ -161,31 +156,31 @@ Partial Public Class DupesFrm
     ''' cancel controls stay enabled.
     ''' </summary>
     Private Sub LockCtls(ByVal Action As Boolean)
-        CType(Me.Timer1, Timer).Enabled = Not Action
+        Me.Timer1.Enabled = Not Action
         Me.ResultList.Enabled = Action
         ' Redraw the grid now so its enabled state shows at once.
         Me.ResultList.Refresh()
         Me.MenuStrip1.Enabled = Action
-        CType(Me.grp_Locations, Control).Enabled = Action
-        CType(Me.grp_Filters, Control).Enabled = Action
-        CType(Me.grp_Exclusions, Control).Enabled = Action
-        CType(Me.grp_SearchEngine, Control).Enabled = Action
-        CType(Me.grp_Preview, Control).Enabled = Action
+        Me.grp_Locations.Enabled = Action
+        Me.grp_Filters.Enabled = Action
+        Me.grp_Exclusions.Enabled = Action
+        Me.grp_SearchEngine.Enabled = Action
+        Me.grp_Preview.Enabled = Action
         Me.m_scan.Enabled = Action
-        CType(Me.t_btn_Scan, ToolStripItem).Enabled = Action
-        CType(Me.btn_Search, Control).Enabled = Action
-        CType(Me.m_cancel, ToolStripMenuItem).Enabled = Not Action
-        CType(Me.t_btn_cancel, ToolStripItem).Enabled = Not Action
-        CType(Me.btn_Cancel, Control).Enabled = Not Action
-        CType(Me.t_MarkEasy, ToolStripItem).Enabled = Action
-        CType(Me.t_Rename, ToolStripItem).Enabled = Action
-        CType(Me.t_copy, ToolStripItem).Enabled = Action
-        CType(Me.t_move, ToolStripItem).Enabled = Action
-        CType(Me.t_delete, ToolStripItem).Enabled = Action
+        Me.t_btn_Scan.Enabled = Action
+        Me.btn_Search.Enabled = Action
+        Me.m_cancel.Enabled = Not Action
+        Me.t_btn_cancel.Enabled = Not Action
+        Me.btn_Cancel.Enabled = Not Action
+        Me.t_MarkEasy.Enabled = Action
+        Me.t_Rename.Enabled = Action
+        Me.t_copy.Enabled = Action
+        Me.t_move.Enabled = Action
+        Me.t_delete.Enabled = Action
         Me.t_preview.Enabled = Action
-        CType(Me.btn_tp1, ToolStripItem).Enabled = Action
-        CType(Me.btn_tp2, ToolStripItem).Enabled = Action
-        CType(Me.t_export, ToolStripItem).Enabled = Action
+        Me.btn_tp1.Enabled = Action
+        Me.btn_tp2.Enabled = Action
+        Me.t_export.Enabled = Action
     End Sub
 
 
@@ -196,7 +191,7 @@ Partial Public Class DupesFrm
 
         Dim FileStrm As ZipInputStream, ZipRec As ZipEntry
         ' Clone copies the schema only, so the result starts with no rows.
-        Dim Task2dbClone As DataTable = FilesDb.Clone
+        Dim ZipTable As DataTable = FilesDb.Clone
 
         Try
             FileStrm = New ZipInputStream(IO.File.OpenRead(FileName))
@@ -206,7 +201,7 @@ Partial Public Class DupesFrm
                 ' Folder entries are skipped; only files become rows.
                 If ZipRec.IsFile Then
 
-                    dtrRow = Task2dbClone.NewRow
+                    dtrRow = ZipTable.NewRow
                     ' Name holds the archive path plus a trailing backslash.
                     dtrRow.Item("Name") = FileName & "\"
                     dtrRow.Item(ModuleLoader.DecryptString(16308)) = Me.GetFileName(ZipRec.Name)
@@ -218,7 +213,7 @@ Partial Public Class DupesFrm
 
                     dtrRow.Item("Compressed Size") = ""
 
-                    Task2dbClone.Rows.Add(dtrRow)
+                    ZipTable.Rows.Add(dtrRow)
                 End If
 
                 ZipRec = FileStrm.GetNextEntry
@@ -227,18 +222,18 @@ Partial Public Class DupesFrm
         Catch Ex As Exception
             ' On any read failure the rows gathered so far are discarded, so the caller gets an
             ' empty table, never a partial listing.
-            Task2dbClone.Clear()
+            ZipTable.Clear()
             If FileStrm IsNot Nothing Then FileStrm.Close()
             My.Forms.ErrorLog.WriteLog(CStr(Err.Number), "Cycles.Zip", Err.GetException.ToString, FileName)
         End Try
 
 
-        Return Task2dbClone
+        Return ZipTable
     End Function
 
     Private Function isDirExcluded(ByVal vDir As String) As Boolean
         Dim Nii As Short
-        Dim ExItems As ListBox.ObjectCollection = CType(Me.lst_Exclusions, ListBox).Items
+        Dim ExItems As ListBox.ObjectCollection = Me.lst_Exclusions.Items
         For Nii = 0 To ExItems.Count - 1
             ' Case-insensitive, so "c:\temp\a" is excluded by "C:\Temp".
             If IsInFolder(vDir, ExItems.Item(Nii).ToString, StringComparison.OrdinalIgnoreCase) Then

@@ -10,7 +10,7 @@ Partial Public Class DupesFrm
     ''' block returns and skips the remaining steps.
     ''' </summary>
     Private Sub MainFrm_Load(sender As Object, e As EventArgs)
-        Dim num As Long
+        Dim num As Integer
 
         Try
             opt_MatchingFiles.Visible = False
@@ -102,7 +102,7 @@ Partial Public Class DupesFrm
             ' characters. A return of 0 (failure) leaves WinDir empty.
             WinDir = Space(255)
             num = GetWindowsDirectory(WinDir, 255)
-            WinDir = Mid(WinDir, 1, CInt(num))
+            WinDir = Mid(WinDir, 1, num)
 
         Catch ex As Exception
 
@@ -188,7 +188,7 @@ Partial Public Class DupesFrm
             chk_sDateTime.Checked = My.Settings.chk_sDateTime
 
             txt_pPatern.Text = My.Settings.txt_pPattern
-            chk_pFileExt.Checked = CBool(My.Settings.chk_pFileExt)
+            chk_pFileExt.Checked = My.Settings.chk_pFileExt
             chk_pFileSize.Checked = My.Settings.chk_pFileSize
             chk_pDateTime.Checked = My.Settings.chk_pDateTime
 

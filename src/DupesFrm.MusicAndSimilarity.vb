@@ -16,7 +16,6 @@ Partial Public Class DupesFrm
         Dim I, X As Integer
         Dim Dupes As Boolean
         Dim vFirst As Boolean
-        Dim vTemp As String
         Dim tfiletot, vCnt As Short
         Dim vHit() As Boolean
         Dim vSimilarity As Integer
@@ -59,7 +58,6 @@ Partial Public Class DupesFrm
             For X = I + 1 To vTable.Length - 1
                 vCurrentNo = X
                 tfiletot = 0
-                vTemp = String.Empty
                 Dupes = True
 
                 ' A row already placed in a group is not compared again, so a file joins at most
@@ -72,8 +70,7 @@ Partial Public Class DupesFrm
                     vSimilarity = GetSimilarity(vTable(I).Item("Title").ToString, vTable(X) _
                                                 .Item("Title").ToString)
 
-                    If vSimilarity < CDbl(Me.txt_mTitle.Value.ToString) Then Dupes = False
-                    vTemp = ControlChars.NewLine & vSimilarity
+                    If vSimilarity < Me.txt_mTitle.Value Then Dupes = False
                     tfiletot = tfiletot + vSimilarity
                 End If
 
@@ -82,7 +79,6 @@ Partial Public Class DupesFrm
                                                 .Item("Artist").ToString)
 
                     If vSimilarity < Me.txt_mArtist.Value Then Dupes = False
-                    vTemp = vTemp & "" & vSimilarity
                     tfiletot = tfiletot + vSimilarity
                 End If
 
@@ -91,7 +87,6 @@ Partial Public Class DupesFrm
                                                 .Item("Album").ToString)
 
                     If vSimilarity < Me.txt_mAlbum.Value Then Dupes = False
-                    vTemp = vTemp & "" & vSimilarity
                     tfiletot = tfiletot + vSimilarity
                 End If
 

@@ -33,15 +33,15 @@ Partial Public Class DupesFrm
         BackgroundWorker1.RunWorkerAsync()
     End Sub
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim ListFolder As String = ""
+        Dim SingleMask As String = ""
         Dim MaskList As String() = Nothing
 
         ' A mask containing this token runs one fixed-pattern scan per folder; any other mask is
         ' split, and every folder is scanned once per pattern.
         If vFileMask.Contains(ModuleLoader.DecryptString(18136)) Then
-            ListFolder = ModuleLoader.DecryptString(18146)
+            SingleMask = ModuleLoader.DecryptString(18146)
         Else
-            ListFolder = ""
+            SingleMask = ""
             MaskList = Split(vFileMask, ModuleLoader.DecryptString(18156), -1, CompareMethod.Binary)
         End If
 
@@ -53,20 +53,20 @@ Partial Public Class DupesFrm
             ' In the mask-list branch this is True only for each search folder's first ScanPath
             ' call, so its folders are counted once. In the single-pattern branch it stays True.
             vStopFolderCnt = True
-            If ListFolder = String.Empty Then
+            If SingleMask = String.Empty Then
                 For Each item As String In MaskList
                     ScanPath(CStr(lst_Folders.Items(x)), item)
                     vStopFolderCnt = False
                 Next
             Else
-                ScanPath(CStr(lst_Folders.Items(x)), ListFolder)
+                ScanPath(CStr(lst_Folders.Items(x)), SingleMask)
             End If
         Next
         FilesDb.EndLoadData()
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
-        Dim FilterString As String = ""
+        Dim SortExpression As String = ""
         Dim dv() As DataRow = Nothing
         vFinish = Now
         ' TimeSpan.ToString gives "hh:mm:ss.fffffff", and cutting two characters past the last
@@ -79,36 +79,36 @@ Partial Public Class DupesFrm
         Timer1.Enabled = False
         Me.Timer2.Enabled = True
         If opt_ByteByByte.Checked = True Then
-            FilterString = ModuleLoader.DecryptString(18212)
-            If Me.chk_bFileName.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18224)
-            If chk_bFileExt.Checked = True Then FilterString = FilterString & ModuleLoader.DecryptString(18248)
-            If Me.chk_bDateTime.Checked Then FilterString += ModuleLoader.DecryptString(18260)
+            SortExpression = ModuleLoader.DecryptString(18212)
+            If Me.chk_bFileName.Checked Then SortExpression = SortExpression & ModuleLoader.DecryptString(18224)
+            If chk_bFileExt.Checked = True Then SortExpression = SortExpression & ModuleLoader.DecryptString(18248)
+            If Me.chk_bDateTime.Checked Then SortExpression += ModuleLoader.DecryptString(18260)
             ' Select with an empty filter returns every row, and the second argument is the sort
-            ' order, so FilterString is built as a sort expression here and in the branches below.
-            dv = FilesDb.Select("", FilterString)
+            ' order, so SortExpression is built for it here and in the branches below.
+            dv = FilesDb.Select("", SortExpression)
         ElseIf Me.opt_CRC32.Checked Then
-            FilterString = ModuleLoader.DecryptString(18282)
-            If Me.chk_cFileExt.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18294)
-            If Me.chk_cDateTime.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18306)
-            If Me.chk_cZipArchives.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18328)
-            dv = FilesDb.Select("", FilterString & ModuleLoader.DecryptString(18340))
+            SortExpression = ModuleLoader.DecryptString(18282)
+            If Me.chk_cFileExt.Checked Then SortExpression = SortExpression & ModuleLoader.DecryptString(18294)
+            If Me.chk_cDateTime.Checked Then SortExpression = SortExpression & ModuleLoader.DecryptString(18306)
+            If Me.chk_cZipArchives.Checked Then SortExpression = SortExpression & ModuleLoader.DecryptString(18328)
+            dv = FilesDb.Select("", SortExpression & ModuleLoader.DecryptString(18340))
         ElseIf opt_MusicDuplicates.Checked = True Then
             UpdateMp3WmaTags()
             dv = FilesDb.Select("", ModuleLoader.DecryptString(18352))
         ElseIf opt_SameFileName.Checked = True Then
-            If Me.chk_sFileName.Checked Then FilterString = ModuleLoader.DecryptString(18396)
+            If Me.chk_sFileName.Checked Then SortExpression = ModuleLoader.DecryptString(18396)
             ' The separator is added only when a key is already present. If no box is checked, the
             ' sort stays empty and Select returns the rows unsorted.
-            If Me.chk_sFileExt.Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18418), "") & ModuleLoader.DecryptString(18424)
-            If Me.chk_sFileSize.Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18434), "") & ModuleLoader.DecryptString(18440)
-            If Me.chk_sDateTime.Checked Then FilterString += IIf(Len(FilterString) > 0, ModuleLoader.DecryptString(18452), "") & ModuleLoader.DecryptString(18458)
-            dv = FilesDb.Select("", FilterString)
+            If Me.chk_sFileExt.Checked Then SortExpression += IIf(Len(SortExpression) > 0, ModuleLoader.DecryptString(18418), "") & ModuleLoader.DecryptString(18424)
+            If Me.chk_sFileSize.Checked Then SortExpression += IIf(Len(SortExpression) > 0, ModuleLoader.DecryptString(18434), "") & ModuleLoader.DecryptString(18440)
+            If Me.chk_sDateTime.Checked Then SortExpression += IIf(Len(SortExpression) > 0, ModuleLoader.DecryptString(18452), "") & ModuleLoader.DecryptString(18458)
+            dv = FilesDb.Select("", SortExpression)
         ElseIf opt_PatternDuplicates.Checked Then
-            FilterString = ModuleLoader.DecryptString(18478)
-            If Me.chk_pFileExt.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18492)
-            If Me.chk_pFileSize.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18504)
-            If chk_pDateTime.Checked Then FilterString = FilterString & ModuleLoader.DecryptString(18518)
-            dv = FilesDb.Select("", FilterString)
+            SortExpression = ModuleLoader.DecryptString(18478)
+            If Me.chk_pFileExt.Checked Then SortExpression = SortExpression & ModuleLoader.DecryptString(18492)
+            If Me.chk_pFileSize.Checked Then SortExpression = SortExpression & ModuleLoader.DecryptString(18504)
+            If chk_pDateTime.Checked Then SortExpression = SortExpression & ModuleLoader.DecryptString(18518)
+            dv = FilesDb.Select("", SortExpression)
         End If
         ' The selected rows travel on as an array, so the table is disposed before the second
         ' worker starts.

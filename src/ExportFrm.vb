@@ -17,12 +17,12 @@ Public Class ExportFrm
             MsgBox("There are no duplicate files to export.", MsgBoxStyle.Critical, "Nothing to export")
             Exit Sub
         End If
-        If txt_path.Text.ToString.Trim.Length = 0 Then
+        If txt_path.Text.Trim.Length = 0 Then
             MsgBox("Please enter an output path", MsgBoxStyle.OkOnly, "No output path")
             ' A blank path opens the Save dialog. If it is still blank afterwards (dialog
             ' cancelled on first use), nothing is written.
             btn_Browse.PerformClick()
-            If txt_path.Text.ToString.Trim.Length = 0 Then Exit Sub
+            If txt_path.Text.Trim.Length = 0 Then Exit Sub
         End If
         ' The export loops set pbar.Value to a row index. Every index they visit must stay at or
         ' below this value, or the ProgressBar throws ArgumentOutOfRangeException.
@@ -57,7 +57,7 @@ Public Class ExportFrm
         Dim count As Integer
         Dim str As String
         Try
-            stream = New StreamWriter(CStr(txt_path.Text))
+            stream = New StreamWriter(txt_path.Text)
             stream.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
             stream.WriteLine("<results>")
             ' The count comes from DupesDb; marks and cell values come from ResultList at the
@@ -114,7 +114,7 @@ Public Class ExportFrm
         Dim stream As StreamWriter
         Dim max, i, X As Integer
         Try
-            stream = New StreamWriter(CStr(txt_path.Text))
+            stream = New StreamWriter(txt_path.Text)
 
             stream.WriteLine("<html>")
             stream.WriteLine("<head>")
@@ -214,7 +214,7 @@ Public Class ExportFrm
         Dim str As String
         Dim stream As StreamWriter
         Dim X As Integer
-        stream = New StreamWriter(CStr(txt_path.Text))
+        stream = New StreamWriter(txt_path.Text)
         Try
             str = ""
             max = My.Forms.DupesFrm.ResultList.ColumnCount - 1
@@ -308,35 +308,35 @@ Public Class ExportFrm
     End Sub
 
     Private Sub SaveSettingToReg()
-        Dim B, A As String
-        A = ""
-        B = ""
+        Dim ExportFormat, FileScope As String
+        FileScope = ""
+        ExportFormat = ""
 
         ' If no option is checked, an empty string is stored, and Load then keeps the designer
         ' defaults.
         If opt_allFiles.Checked = True Then
-            A = "All"
+            FileScope = "All"
         End If
         If opt_selFiles.Checked Then
-            A = "Selected"
+            FileScope = "Selected"
         End If
         If opt_markedFiles.Checked Then
-            A = "Marked"
+            FileScope = "Marked"
         End If
 
         If opt_html.Checked Then
-            B = "HTML"
+            ExportFormat = "HTML"
         End If
         If opt_xml.Checked Then
-            B = "XML"
+            ExportFormat = "XML"
         End If
         If opt_del.Checked Then
-            B = "Delimited"
+            ExportFormat = "Delimited"
         End If
 
-        SaveSetting("Duplicate Finder", "File Types", "pastOptions", A)
+        SaveSetting("Duplicate Finder", "File Types", "pastOptions", FileScope)
 
-        SaveSetting("Duplicate Finder", "File Types", "Format", B)
+        SaveSetting("Duplicate Finder", "File Types", "Format", ExportFormat)
 
         SaveSetting("Duplicate Finder", "File Types", "Seperater", txt_sep.Text)
 

@@ -113,11 +113,6 @@ Public Class FileCopyFrm
             Timer1.Enabled = True
             SaveSetting()
 
-            If txt_path.Text.Trim().Length = 0 Then
-                General_Functions.NewMsgBox("Please enter a destination", 0)
-                Exit Sub
-            End If
-
             BackgroundWorker1.RunWorkerAsync()
         Else
             MsgBox("No files are marked", MsgBoxStyle.OkOnly, "Files")
@@ -201,7 +196,7 @@ Public Class FileCopyFrm
 
             fpath = CStr(row("FullName"))
             If chk_CopyStructure.Checked Then
-                MovePath = CreateFolderStructure(row("FullName"), txt_path.Text.ToString)
+                MovePath = CreateFolderStructure(row("FullName"), txt_path.Text)
                 SavePath = MovePath & "\" & row("Name") & row("Ext")
             Else
                 MovePath = txt_path.Text
@@ -291,8 +286,8 @@ Public Class FileCopyFrm
         End If
         ' The dead-entries dialog opens modally after this form closes.
         Me.Close()
-        Dim MDelEntry As New DeadEntriesFrm
-        MDelEntry.ShowDialog()
+        Dim DeadEntries As New DeadEntriesFrm
+        DeadEntries.ShowDialog()
     End Sub
 
     ''' <summary>

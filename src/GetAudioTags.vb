@@ -19,9 +19,9 @@ Partial Public Class GetAudioTags
         Dim NewHours As String
         Dim NewSecs As String
 
-        sec = Int(sec Mod 60)
+        sec = sec Mod 60
         TotalHours = Int(TotalMins / 60)
-        TotalMins = Int(TotalMins Mod 60)
+        TotalMins = TotalMins Mod 60
 
         If sec > 9 Then
             NewSecs = sec.ToString
@@ -77,16 +77,13 @@ Partial Public Class GetAudioTags
                 Dim ts As System.TimeSpan = id3.FirstMPEGFrameInfo.Duration
                 ' The Double-to-Integer conversion rounds the seconds rather than truncating them.
                 sec = ts.Duration.TotalSeconds
-                Dim tsLength As System.TimeSpan = id3.FirstMPEGFrameInfo.Duration
                 ' Any positive duration is formatted by ConvertSeconds. A zero duration is
                 ' formatted by TimeSpan as 00:00:00.
-                If tsLength.TotalHours > 0 Then
+                If ts.TotalHours > 0 Then
                     Length = ConvertSeconds(sec)
                 Else
-                    Length = tsLength.ToString
+                    Length = ts.ToString
                 End If
-
-                Exit Select
             Case Name Like "*.wma"
                 Dim wmatag As New WmaTag(FileName)
 
@@ -116,8 +113,6 @@ Partial Public Class GetAudioTags
                 ' Integer division with Int drops the remainder, so 128,000 gives "128".
                 BitRate = CStr(Int(mdEd.GetAttributeByName("Bitrate") / 1000))
                 mdEd.Dispose()
-
-                Exit Select
             ' Any name not matched above throws, so callers must handle unsupported files.
             Case Else
                 Throw (New Exception("Audio File Type Not Recognized"))
@@ -168,7 +163,7 @@ Partial Public Class GetAudioTags
         Private Function readUnicodeString() As String
             Dim len As Short = Br.ReadInt16
             Dim wordsToRead As Short = Math.Round(len / 2)
-            Return readUnicodeString(CType(wordsToRead, Short))
+            Return readUnicodeString(wordsToRead)
         End Function
 
         Private Sub processExtendedContentBlock()
@@ -271,7 +266,7 @@ Partial Public Class GetAudioTags
             Dim copyrightLen As Short
             Dim descriptionLen As Short
             Dim ratingLen As Short
-            Dim titleLen2 As Short
+            Dim wordCount As Short
 
             ' All five length words come before the strings, so they must be read first.
             titleLen = Br.ReadInt16() ' Get the length of the title string
@@ -283,12 +278,12 @@ Partial Public Class GetAudioTags
             ratingLen = Br.ReadInt16()
 
             If titleLen > 0 Then
-                titleLen2 = Math.Round(titleLen / 2)
-                Title = readUnicodeString(CType(titleLen2, Short))
+                wordCount = Math.Round(titleLen / 2)
+                Title = readUnicodeString(wordCount)
             End If
             If authorLen > 0 Then
-                titleLen2 = Math.Round(authorLen / 2)
-                Artist = readUnicodeString(CType(titleLen2, Short))
+                wordCount = Math.Round(authorLen / 2)
+                Artist = readUnicodeString(wordCount)
             End If
 
         End Sub

@@ -32,8 +32,8 @@ Public Class RenameFrm
         Me.txt_PostFix.Focus()
     End Sub
     Private Sub renameFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Me.txt_PreFix.Text = GetSetting("RalreLor", "RenPre", "PFix", CStr("_"))
-        Me.txt_PostFix.Text = GetSetting("RalreLor", "RenPost", "PFix", CStr("_"))
+        Me.txt_PreFix.Text = GetSetting("RalreLor", "RenPre", "PFix", "_")
+        Me.txt_PostFix.Text = GetSetting("RalreLor", "RenPost", "PFix", "_")
 
         ' CBool throws InvalidCastException if the stored value is not a Boolean string such as
         ' "True" or "False".
@@ -54,8 +54,8 @@ Public Class RenameFrm
     Private Sub SaveSettingToReg()
         SaveSetting("RalreLor", "RenNum", "Fixed", CStr(Me.opt_1.Checked))
         SaveSetting("RalreLor", "RenNum", "Sequence", CStr(Me.opt_2.Checked))
-        SaveSetting("RalreLor", "RenPre", "PFix", CStr(Me.txt_PreFix.Text))
-        SaveSetting("RalreLor", "RenPost", "PFix", CStr(Me.txt_PostFix.Text))
+        SaveSetting("RalreLor", "RenPre", "PFix", Me.txt_PreFix.Text)
+        SaveSetting("RalreLor", "RenPost", "PFix", Me.txt_PostFix.Text)
     End Sub
     ''' <summary>
     ''' Renames every marked file with the prefix or the postfix, as lbl_Sample shows, and keeps
