@@ -2,7 +2,7 @@
 Namespace AxWMPLib
     Public Class AxWindowsMediaPlayer
         Inherits Label
-        Public ReadOnly Property settings As New WMPLib.PlayerSettings
+        Public ReadOnly Property settings As New WMPLib.IWMPSettings
         Private u As String
 
         Public Property URL As String
@@ -18,7 +18,7 @@ Namespace AxWMPLib
 End Namespace
 
 Namespace WMPLib
-    Public Class PlayerSettings
+    Public Class IWMPSettings
         Public Property autoStart As Boolean
     End Class
 End Namespace

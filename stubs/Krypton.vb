@@ -121,7 +121,6 @@ Namespace ComponentFactory.Krypton.Toolkit
     End Class
     Public Class KryptonWrapLabel
         Inherits Label
-        Public ReadOnly Property Values As New StateValues(Me)
         Public ReadOnly Property StateNormal As New StateValues(Me)
         Public Property LabelStyle As LabelStyle
     End Class
@@ -180,7 +179,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         Inherits Component
         Friend B As New Button With {.Dock = DockStyle.Right, .Width = 22, .FlatStyle = FlatStyle.Flat, .TabStop = False}
         Friend Owner As KryptonHeaderGroup
-        Private t As PaletteButtonSpecStyle, x As String, vis As Boolean = True
+        Private t As PaletteButtonSpecStyle, txt As String
         Public Event Click As EventHandler
         Sub New()
             AddHandler B.Click, Sub() PerformClick()
@@ -190,10 +189,10 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property ExtraText As String
         Public Property Text As String
             Get
-                Return x
+                Return txt
             End Get
             Set(v As String)
-                x = v : Type = t
+                txt = v : Type = t
             End Set
         End Property
         Public Property Type As PaletteButtonSpecStyle
@@ -202,7 +201,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(v As PaletteButtonSpecStyle)
                 t = v
-                B.Text = If(x <> "", x, If(v >= 2 And v <= 7, Mid("<>^vx#", v - 1, 1), "..."))
+                B.Text = If(txt <> "", txt, If(v >= PaletteButtonSpecStyle.ArrowLeft And v <= PaletteButtonSpecStyle.FormRestore, Mid("<>^vx#", v - 1, 1), "..."))
             End Set
         End Property
         Public Property Style As PaletteButtonSpecStyle
@@ -213,26 +212,10 @@ Namespace ComponentFactory.Krypton.Toolkit
                 Type = v
             End Set
         End Property
-        Public Property Enabled As Boolean
-            Get
-                Return B.Enabled
-            End Get
-            Set(v As Boolean)
-                B.Enabled = v
-            End Set
-        End Property
-        Public Property Visible As Boolean
-            Get
-                Return vis
-            End Get
-            Set(v As Boolean)
-                vis = v : B.Visible = v
-            End Set
-        End Property
         ' An arrow button of a header group collapses or expands it and turns its arrow round.
         Public Sub PerformClick()
             RaiseEvent Click(Me, EventArgs.Empty)
-            If Owner IsNot Nothing AndAlso t >= 2 AndAlso t <= 5 Then
+            If Owner IsNot Nothing AndAlso t >= PaletteButtonSpecStyle.ArrowLeft AndAlso t <= PaletteButtonSpecStyle.ArrowDown Then
                 Type = t Xor 1
                 Owner.Collapsed = Not Owner.Collapsed
             End If
@@ -263,7 +246,7 @@ Namespace ComponentFactory.Krypton.Toolkit
     ' Panel with a header line (heading and button specs) above its Panel; collapsing leaves the header.
     Public Class KryptonHeaderGroup
         Inherits KryptonPanel
-        Private H As New Panel With {.Dock = DockStyle.Top, .Height = 24}, c As Boolean, sz As Integer
+        Private H As New Panel With {.Dock = DockStyle.Top, .Height = 24}, isCollapsed As Boolean, expandedSize As Integer
         Public ReadOnly Property Panel As New KryptonPanel With {.Dock = DockStyle.Fill}
         Public ReadOnly Property ValuesPrimary As New StateValues(New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft})
         Public ReadOnly Property ButtonSpecs As New ButtonSpecList(H)
@@ -288,22 +271,22 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Property
         Public Property Collapsed As Boolean
             Get
-                Return c
+                Return isCollapsed
             End Get
             Set(v As Boolean)
-                If v = c Then Return
-                c = v
+                If v = isCollapsed Then Return
+                isCollapsed = v
                 Panel.Visible = Not v
                 If H.Dock = DockStyle.Top Then
-                    If v Then sz = Height : Height = H.Height Else Height = sz
+                    If v Then expandedSize = Height : Height = H.Height Else Height = expandedSize
                 Else
-                    If v Then sz = Width : Width = H.Width Else Width = sz
+                    If v Then expandedSize = Width : Width = H.Width Else Width = expandedSize
                 End If
                 RaiseEvent CollapsedChanged(Me, EventArgs.Empty)
             End Set
         End Property
         Public Overrides Function GetPreferredSize(p As Size) As Size
-            If Not c Then Return MyBase.GetPreferredSize(p)
+            If Not isCollapsed Then Return MyBase.GetPreferredSize(p)
             If H.Dock = DockStyle.Left Then Return New Size(H.Width, Height)
             Return New Size(ValuesPrimary.C.PreferredSize.Width + 24 * ButtonSpecs.Count, H.Height)
         End Function
@@ -318,7 +301,7 @@ Namespace ComponentFactory.Krypton.Toolkit
                 If TypeOf i Is KryptonContextMenuSeparator Then
                     c.Add(New ToolStripSeparator)
                 ElseIf TypeOf i Is KryptonContextMenuItem Then
-                    Dim k = CType(i, KryptonContextMenuItem), m As New ToolStripMenuItem(k.Text, k.Image, Sub() k.PerformClick()) With {.Checked = k.Checked}
+                    Dim k = CType(i, KryptonContextMenuItem), m As New ToolStripMenuItem(k.Text, Nothing, Sub() k.PerformClick())
                     k.AddTo(m.DropDownItems)
                     c.Add(m)
                 Else
@@ -345,12 +328,8 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonContextMenuItem
         Inherits KryptonContextMenuItemBase
         Public Property Text As String
-        Public Property Image As Image
-        Public Property Checked As Boolean
-        Public Property CheckOnClick As Boolean
         Public Event Click As EventHandler
         Public Sub PerformClick()
-            If CheckOnClick Then Checked = Not Checked
             RaiseEvent Click(Me, EventArgs.Empty)
         End Sub
     End Class

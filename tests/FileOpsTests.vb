@@ -29,7 +29,7 @@ Public Class FileOpsTests
                                     If TypeOf m Is T Then
                                         If driven Then Continue For
                                         driven = True
-                                        Try : drive(CType(CObj(m), T)) : Catch ex As Exception : seen.Add(ex.Message) : m.Close() : End Try
+                                        Try : drive(CType(m, T)) : Catch ex As Exception : seen.Add(ex.Message) : m.Close() : End Try
                                     ElseIf Not TypeOf m Is DeadEntriesFrm AndAlso m.DialogResult = DialogResult.None Then
                                         seen.Add(If(TypeOf m Is MsgFrm, CType(m, MsgFrm).lbl_Msg.Text, m.Text))
                                         m.DialogResult = DialogResult.OK

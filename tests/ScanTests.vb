@@ -4,9 +4,9 @@ Imports ICSharpCode.SharpZipLib.Zip
 
 Public Class ScanTests
     ''' <summary>RunScan with the filters left open.</summary>
-    Private Function Scan(ByVal f As DupesFrm, ByVal folder As String, ByVal sort As String, Optional ByVal mask As String = "*.*") As DataTable
+    Private Function Scan(ByVal f As DupesFrm, ByVal folder As String, ByVal sort As String) As DataTable
         NoFilters(f)
-        Return RunScan(f, folder, sort, mask)
+        Return RunScan(f, folder, sort)
     End Function
 
     Private Sub NoFilters(ByVal f As DupesFrm)
@@ -28,10 +28,10 @@ Public Class ScanTests
     <Fact>
     Public Sub ByteByByteGroupsFilesWithTheSameBytes()
         Dim d = NewFolder()
-        File.WriteAllText(Path.Combine(d, "a.txt"), "same content")
-        File.WriteAllText(Path.Combine(d, "b.txt"), "same content")
-        File.WriteAllText(Path.Combine(d, "c.txt"), "same contenT")
-        File.WriteAllText(Path.Combine(d, "d.txt"), "other")
+        Put(d, "a.txt", "same content")
+        Put(d, "b.txt", "same content")
+        Put(d, "c.txt", "same contenT")
+        Put(d, "d.txt", "other")
         Dim f = StartMain()
         Try
             f.opt_ByteByByte.Checked = True : f.chk_bFileName.Checked = False : f.chk_bFileExt.Checked = False : f.chk_bDateTime.Checked = False

@@ -95,8 +95,7 @@ Public Class StartTests
         Defaults()
         Dim f = StartMain()
         Try
-            Dim seen = AddFolder(f, "lnk_AddPath_LinkClicked", d1)
-            Assert.Single(seen) ' the folder dialog, answered OK
+            Assert.Single(AddFolder(f, "lnk_AddPath_LinkClicked", d1)) ' the folder dialog, answered OK
             AddFolder(f, "lnk_AddPath_LinkClicked", d1)
             AddFolder(f, "lnk_AddPath_LinkClicked", d2, DialogResult.Cancel)
             Assert.Equal({d1}, Items(f, "lst_Folders"))

@@ -29,9 +29,9 @@ Module TestSupport
     ''' program's own sort expression is hidden) and hands them on as BackgroundWorker2 does; the
     ''' tags are read as BackgroundWorker1_RunWorkerCompleted does.
     ''' </summary>
-    Function RunScan(ByVal f As DupesFrm, ByVal folder As String, ByVal sort As String, Optional ByVal mask As String = "*.*") As DataTable
+    Function RunScan(ByVal f As DupesFrm, ByVal folder As String, ByVal sort As String) As DataTable
         CallMember(f, "ResetCounters")
-        CallMember(f, "ScanPath", folder, mask)
+        CallMember(f, "ScanPath", folder, "*.*")
         If f.opt_MusicDuplicates.Checked Then CallMember(f, "UpdateMp3WmaTags")
         f.BackgroundWorker2.RunWorkerAsync(CType(Member(f, "FilesDb"), DataTable).Select("", sort))
         WaitFor(Function() Not f.BackgroundWorker2.IsBusy AndAlso Not f.BackgroundWorker3.IsBusy AndAlso f.ResultList.DataSource IsNot Nothing)
