@@ -41,7 +41,7 @@ Partial Public Class DupesFrm
 
             Dim files As String()
 
-            files = CType(e.Data, IDataObject).GetData(DataFormats.FileDrop, False)
+            files = e.Data.GetData(DataFormats.FileDrop, False)
 
             Dim i As Integer
             Dim filestring As String

@@ -23,7 +23,7 @@ Partial Public Class DupesFrm
         Dim vDate As Date
         If DoCancel OrElse isDirExcluded(vPath) Then Exit Sub
         vCurrentFolder = vPath
-        If vStopFolderCnt Then vTotalFolders += 1
+        If vCountFolders Then vTotalFolders += 1
         Try
             For Each f As String In Directory.GetFiles(vPath, vMask)
                 If DoCancel Then Exit Sub
@@ -227,10 +227,10 @@ Partial Public Class DupesFrm
     ''' Grows or shrinks the preview pictures and players; they stay 50 pixels or more.
     ''' </summary>
     Private Sub ZoomPreview(ByVal Change As Integer)
-        pWidht = CStr(Math.Max(50, CInt(pWidht) + Change))
-        pHieght = CStr(Math.Max(50, CInt(pHieght) + Change))
+        pWidth = CStr(Math.Max(50, CInt(pWidth) + Change))
+        pHeight = CStr(Math.Max(50, CInt(pHeight) + Change))
         For Each c As Control In Flow_Preview.Controls
-            c.Size = New Size(CInt(pWidht), CInt(pHieght))
+            c.Size = New Size(CInt(pWidth), CInt(pHeight))
         Next
     End Sub
 
@@ -296,8 +296,8 @@ Partial Public Class DupesFrm
             .GroupColor2 = m_grp_color2.BackColor
             .FileSizeFormat = FileSizeFormat
             .SelectedSkin = KM.GlobalPaletteMode
-            .PHeight = CInt(pHieght)
-            .PWidth = CInt(pWidht)
+            .PHeight = CInt(pHeight)
+            .PWidth = CInt(pWidth)
             .Save()
         End With
     End Sub

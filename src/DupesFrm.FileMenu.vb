@@ -47,7 +47,7 @@ Partial Public Class DupesFrm
         End If
         sei.lpFile = Path
         sei.lpVerb = "properties"
-        sei.nShow = 5
+        sei.nShow = SW_SHOW
         ' The properties verb comes from shell context-menu handlers, so ShellExecuteEx needs this
         ' mask to find it.
         sei.fMask = SEE_MASK_INVOKEIDLIST
@@ -64,7 +64,7 @@ Partial Public Class DupesFrm
     End Sub
 
     Private Sub m_cancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        NewMsgBox("Stop Scan?", MsgBoxStyle.OkOnly)
+        NewMsgBox("Stop Scan?", 0)
         DoCancel = True
     End Sub
 

@@ -282,15 +282,15 @@ Partial Public Class DupesFrm
 
             ' Saved panel sizes under 50 fall back to 150, and the result is kept as a string.
             If My.Settings.PHeight >= 50 Then
-                pHieght = CStr(My.Settings.PHeight)
+                pHeight = CStr(My.Settings.PHeight)
             Else
-                pHieght = CStr(150)
+                pHeight = CStr(150)
             End If
 
             If My.Settings.PWidth >= 50 Then
-                pWidht = CStr(My.Settings.PWidth)
+                pWidth = CStr(My.Settings.PWidth)
             Else
-                pWidht = CStr(150)
+                pWidth = CStr(150)
             End If
 
             ' The window size is not restored from settings. Every start uses 800 by 600, centred,

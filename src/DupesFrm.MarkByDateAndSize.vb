@@ -4,7 +4,6 @@ Partial Public Class DupesFrm
     Inherits KryptonForm
 
 
-    'a datarow object to hold a row in the dupesdb
 
 #Region "Dupe Menu Toolbar"
 
@@ -123,7 +122,7 @@ Partial Public Class DupesFrm
         dtbSameFilenameRows.Dispose()
 
         'update the progress label with the marked file count and total size
-        Me.lblProgress.Text = "Marked: " & CStr(intMarkedCounter) & " Duplicates Total: " & CStr(ConvertFileSizeAuto(dblTotalFileSize))
+        Me.lblProgress.Text = "Marked: " & CStr(intMarkedCounter) & " Duplicates Total: " & ConvertFileSizeAuto(dblTotalFileSize)
 
         'update the datagridview
         Me.ResultList.Refresh()
@@ -234,7 +233,7 @@ Partial Public Class DupesFrm
         dtbSameFilenameRows.Dispose()
 
         'update the progress label with the marked file count and total size
-        Me.lblProgress.Text = "Marked: " & CStr(intMarkedCounter) & " Duplicates Total: " & CStr(ConvertFileSizeAuto(dblTotalFileSize))
+        Me.lblProgress.Text = "Marked: " & CStr(intMarkedCounter) & " Duplicates Total: " & ConvertFileSizeAuto(dblTotalFileSize)
 
         'update the datagridview
         Me.ResultList.Refresh()
@@ -343,7 +342,7 @@ Partial Public Class DupesFrm
         dtbSameFilenameRows.Dispose()
 
         'update the progress label with the marked file count and total size
-        Me.lblProgress.Text = "Marked: " & CStr(intMarkedCounter) & " Duplicates Total: " & CStr(ConvertFileSizeAuto(dblTotalFileSize))
+        Me.lblProgress.Text = "Marked: " & CStr(intMarkedCounter) & " Duplicates Total: " & ConvertFileSizeAuto(dblTotalFileSize)
 
         'update the datagridview
         Me.ResultList.Refresh()

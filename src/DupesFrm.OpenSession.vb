@@ -9,7 +9,7 @@ Partial Public Class DupesFrm
     Private Sub m_OpenSession_Click(ByVal sender As Object, ByVal e As EventArgs)
 
         Dim m_iLoopCount As Integer
-        Dim m_iGrpCount As Integer
+        Dim m_iRowCount As Integer
         Dim m_sSearchType As String
 
         ' Clearing the name stops the dialog from preselecting the last file.
@@ -155,17 +155,17 @@ Partial Public Class DupesFrm
                 Me.lblStatus.Text = m_dataArray(1)
 
                 ' Duplicate rows
-                m_iGrpCount = 0
+                m_iRowCount = 0
                 ' Every line after the settings is one duplicate row.
                 Do While Not m_sr.EndOfStream
-                    m_iGrpCount = m_iGrpCount + 1
+                    m_iRowCount = m_iRowCount + 1
 
                     ' Every 100 lines the UI is pumped and the count is shown. For example,
                     ' 250 rows update the label at 100 and 200. Other UI events can run in the
                     ' middle of the load.
-                    If m_iGrpCount Mod 100 = 0 Then
+                    If m_iRowCount Mod 100 = 0 Then
                         Application.DoEvents()
-                        Me.lblProgress.Text = Licensing.ModuleLoader.DecryptString(8428) & CStr(m_iGrpCount)
+                        Me.lblProgress.Text = Licensing.ModuleLoader.DecryptString(8428) & CStr(m_iRowCount)
                     End If
 
                     m_dataArray = m_sr.ReadLine.ToString.Split(CChar("|"))

@@ -5,10 +5,6 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Public Class DupesFrm
     Inherits KryptonForm
 
-#Region "Declarations"
-    'Database
-
-#End Region
 
 #Region "ResultList"
     Private Sub ResultList_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
@@ -69,8 +65,8 @@ Partial Public Class DupesFrm
                 Select Case Ext
                     Case "media-type-01", "media-type-02", "media-type-03", "media-type-04", "media-type-05", "media-type-06", "media-type-07", "media-type-08", "media-type-09", "media-type-10", "media-type-11", "media-type-12", "media-type-13", "media-type-14", "media-type-15", "media-type-16", "media-type-17", "media-type-18", "media-type-19", "media-type-20", "media-type-21", "media-type-22"
                         vPlayers(irows) = New AxWMPLib.AxWindowsMediaPlayer
-                        vPlayers(irows).Height = CInt(pHieght)
-                        vPlayers(irows).Width = CInt(pWidht)
+                        vPlayers(irows).Height = CInt(pHeight)
+                        vPlayers(irows).Width = CInt(pWidth)
                         Flow_Preview.Controls.Add(vPlayers(irows))
                         ' Autostart is turned off before the URL is set, so the file loads without
                         ' playing.
@@ -90,10 +86,10 @@ Partial Public Class DupesFrm
                         ' Image.FromFile keeps the file locked until disposed, so only the
                         ' thumbnail copy is kept.
                         tmpimage = Image.FromFile(rows1(irows)("FullName").ToString)
-                        vPics(irows).Image = tmpimage.GetThumbnailImage(CInt(pWidht), CInt(pHieght), Nothing, imageHandle)
+                        vPics(irows).Image = tmpimage.GetThumbnailImage(CInt(pWidth), CInt(pHeight), Nothing, imageHandle)
                         tmpimage.Dispose()
-                        vPics(irows).Height = CInt(pHieght)
-                        vPics(irows).Width = CInt(pWidht)
+                        vPics(irows).Height = CInt(pHeight)
+                        vPics(irows).Width = CInt(pWidth)
                         Flow_Preview.Controls.Add(vPics(irows))
                         ToolTip1.IsBalloon = True
                         ToolTip1.ToolTipTitle = "Picture"

@@ -9,8 +9,8 @@ Partial Public Class DupesFrm
 
     Private Sub m_SaveSession_Click(ByVal sender As Object, ByVal e As EventArgs)
 
-        Dim D, Y2, Z2 As Integer
-        Dim MaxCount, MaxCount2 As Integer
+        Dim D, RowNo, ColNo As Integer
+        Dim MaxCount, MaxCol As Integer
         Dim R As String
 
         ' Leaves before any dialog is shown when this check returns True.
@@ -26,7 +26,7 @@ Partial Public Class DupesFrm
             LockCtls(False)
             ' Using closes the file even when a write throws. Lines already written stay in
             ' the file.
-            Using O As New StreamWriter(CStr(Me.SaveFileDialog1.FileName))
+            Using O As New StreamWriter(Me.SaveFileDialog1.FileName)
                 R = String.Empty
                 ' Every folder is followed by a separator, including the last. An empty list
                 ' gives an empty value, because a MaxCount of -1 skips the loop.
@@ -101,23 +101,23 @@ Partial Public Class DupesFrm
                 MaxCount = DupesDb.Rows.Count - 1
                 ' Result rows follow the settings lines. Anything that reads the file must
                 ' expect the settings in this exact order.
-                For Y2 = 0 To MaxCount
+                For RowNo = 0 To MaxCount
                     ' Stops writing further rows. The file still closes normally, and the
                     ' success text is still shown.
                     If DoCancel Then Exit For
                     ' Runs every 100 rows so the window stays responsive and DoCancel can
                     ' change mid-save. For example, 250 rows update the label at rows 0, 100
                     ' and 200.
-                    If Y2 Mod 100 = 0 Then
+                    If RowNo Mod 100 = 0 Then
                         Application.DoEvents()
-                        Me.lblProgress.Text = ModuleLoader.DecryptString(9826) & CStr(Y2) & ModuleLoader.DecryptString(9892) & CStr(DupesDb.Rows.Count - 1) & ModuleLoader.DecryptString(9898)
+                        Me.lblProgress.Text = ModuleLoader.DecryptString(9826) & CStr(RowNo) & ModuleLoader.DecryptString(9892) & CStr(DupesDb.Rows.Count - 1) & ModuleLoader.DecryptString(9898)
                     End If
                     R = String.Empty
-                    MaxCount2 = DupesDb.Columns.Count - 1
-                    For Z2 = 0 To MaxCount2
+                    MaxCol = DupesDb.Columns.Count - 1
+                    For ColNo = 0 To MaxCol
                         ' Each cell is followed by the separator, the last one included. A
                         ' DBNull cell is written as an empty string.
-                        R = R & DupesDb.Rows(Y2)(Z2).ToString() & ModuleLoader.DecryptString(9904)
+                        R = R & DupesDb.Rows(RowNo)(ColNo).ToString() & ModuleLoader.DecryptString(9904)
                     Next
                     O.WriteLine(R)
                 Next
@@ -125,7 +125,7 @@ Partial Public Class DupesFrm
 
             Me.lblProgress.Text = ModuleLoader.DecryptString(9910)
             LockCtls(True)
-        Catch ms As Exception
+        Catch ex As Exception
             ' Writes the details to the error log instead of rethrowing, so a failed save only
             ' changes the progress label.
             My.Forms.ErrorLog.WriteLog(CStr(Err.Number), Err.Description, Err.GetException().ToString(), "")

@@ -52,11 +52,11 @@ Partial Public Class DupesFrm
         For x As Int16 = 0 To lst_Folders.Items.Count - 1
             ' In the mask-list branch this is True only for each search folder's first ScanPath
             ' call, so its folders are counted once. In the single-pattern branch it stays True.
-            vStopFolderCnt = True
+            vCountFolders = True
             If SingleMask = String.Empty Then
                 For Each item As String In MaskList
                     ScanPath(CStr(lst_Folders.Items(x)), item)
-                    vStopFolderCnt = False
+                    vCountFolders = False
                 Next
             Else
                 ScanPath(CStr(lst_Folders.Items(x)), SingleMask)

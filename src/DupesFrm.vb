@@ -55,7 +55,7 @@ Partial Class DupesFrm
     Private vCurrentNo As Integer 
     Private vTotalFiles As Integer
     Private vTotalFolders As Integer   
-    Private vStopFolderCnt As Boolean 
+    Private vCountFolders As Boolean 
     ''' <summary>
     ''' A Double counts exactly only up to 2^53 (about 9.0e15), which is far beyond any Integer
     ''' count.
@@ -95,15 +95,14 @@ Partial Class DupesFrm
     ''' This array is Nothing until ReDim. PictureBox images are not disposed with the array.
     ''' </summary>
     Private vPics() As PictureBox
-    Private pWidht As String
-    Private pHieght As String
+    Private pWidth As String
+    Private pHeight As String
     ''' <summary>
     ''' This array is Nothing until ReDim, and its elements are limited to the Short range.
     ''' </summary>
     Private GrpColorArray() As Short  
     ''' <summary>
-    ''' This list is Nothing until it is created. An ArrayList is untyped, so items need a cast when
-    ''' read.
+    ''' An ArrayList is untyped, so items need a cast when read.
     ''' </summary>
     Private vErrorList As New System.Collections.ArrayList
 

@@ -10,7 +10,6 @@ Public Class FileCopyFrm
     ''' Read by the worker before each row, so a file already in progress still finishes.
     ''' </summary>
     Dim DoCancel As Boolean = False
-    Dim i As Integer
     Dim FileCnt As Integer
     ''' <summary>
     ''' Counts every marked row, originals included. It drives both the progress bar and the 50-file
@@ -18,7 +17,6 @@ Public Class FileCopyFrm
     ''' originals.
     ''' </summary>
     Dim Cnt As Integer = 0
-    Dim SelStart As Short = 0
     Dim MovePath As String = String.Empty
     Dim DelCnt As Integer = 0
     Dim Path As String

@@ -183,8 +183,8 @@ Public Class MarkingTests
             f.DupesDb.Rows(2)("Ext") = "image-type-05"
             f.DupesDb.Rows(3)("Ext") = "image-type-05"
             f.grp_Preview.Collapsed = False
-            SetMember(f, "pWidht", "100")
-            SetMember(f, "pHieght", "80")
+            SetMember(f, "pWidth", "100")
+            SetMember(f, "pHeight", "80")
             Dim flow = CType(Member(f, "Flow_Preview"), FlowLayoutPanel)
             Dim shown = Function() String.Join(",", flow.Controls.Cast(Of Control).Select(Function(c) c.GetType.Name & c.Width & "x" & c.Height))
             f.ResultList.CurrentCell = f.ResultList.Rows(1).Cells(2)

@@ -215,7 +215,7 @@ Public Class ScanTests
         Try
             f.opt_ByteByByte.Checked = True : f.chk_bFileName.Checked = False : f.chk_bFileExt.Checked = False : f.chk_bDateTime.Checked = False
             NoFilters(f)
-            SetMember(f, "vStopFolderCnt", True)
+            SetMember(f, "vCountFolders", True)
             Found(f, d, "*.*")
             Click(f, "Timer1_Tick")
             Assert.Equal({d, "Scanning 2 Files in 1"}, {f.lblProgress.Text, f.lblStatus.Text})
