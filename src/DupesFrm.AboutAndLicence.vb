@@ -3,12 +3,6 @@ Imports System.Security.Cryptography
 Imports VB = Microsoft.VisualBasic
 Imports System.ComponentModel.Design
 Imports ComponentFactory.Krypton.Toolkit
-Imports ComponentFactory.Krypton.Navigator
-Imports ComponentFactory.Krypton.Ribbon
-Imports ComponentFactory.Krypton.Workspace
-Imports ComponentFactory.Krypton.Docking
-Imports ComponentFactory.Krypton.Command
-Imports ComponentFactory.Krypton.Ribbon.ColorTables
 Imports WMPLib
 Imports Duplicate_Finder_2009.My.Resources
 Imports ICSharpCode.SharpZipLib.Zip

@@ -208,11 +208,7 @@ Partial Public Class DupesFrm
         Dim Cost As Integer
         ' cost
 
-        ' Step 2
-
         ReDim d(n + 1, m + 1)
-
-        ' Step 1
 
         If n = 0 Then
             Return m
@@ -221,8 +217,6 @@ Partial Public Class DupesFrm
         If m = 0 Then
             Return n
         End If
-
-        ' Step 3
 
         For i = 0 To n Step 1
 
@@ -237,15 +231,9 @@ Partial Public Class DupesFrm
 
         Next
 
-        ' Step 4
-
         For i = 1 To n Step 1
 
-            ' Step 5
-
             For j = 1 To m Step 1
-
-                ' Step 6
 
                 If LCase(t.Substring(j - 1, 1)) = LCase(s.Substring(i - 1, 1)) Then
 
@@ -257,15 +245,11 @@ Partial Public Class DupesFrm
 
                 End If
 
-                ' Step 7
-
                 d(i, j) = Min3(d(i - 1, j) + 1, d(i, j - 1) + 1, d(i - 1, j - 1) + Cost)
 
             Next
 
         Next
-
-        ' Step 8
 
         Return d(n, m)
 
